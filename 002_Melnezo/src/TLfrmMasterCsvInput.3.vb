@@ -572,3 +572,7 @@ Partial Public Class TLfrmMasterCsvInput
         End If
     End Sub
 End Class
+Partial Public Class TLfrmMasterCsvInput
+    Private Sub 処理開始()
+    End Sub
+End Class

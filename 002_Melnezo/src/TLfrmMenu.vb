@@ -30,7 +30,7 @@ Public Class TLfrmMenu
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim f As New TLfrmKaikeiMeiM
+        Dim f As New frmKaikeiMeiM
         Call subFormOpn(f)
 
     End Sub

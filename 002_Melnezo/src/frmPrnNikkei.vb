@@ -333,7 +333,7 @@ Public Class frmPrnNikkei
                 ' The last value is the entry's 会計管理 SEQ. Only detail rows get a nonzero value
                 ' here, and this is what the SEQK>0 queries and the balance column in PrintPage
                 ' rely on.
-                sqlstr &= wdb.pTable(ii)("SEQ") & ")"
+                sqlstr &= wdb.pTable.Rows(ii)("SEQ") & ")"
                 cm.CommandText = sqlstr
                 cm.ExecuteNonQuery()
             Next

@@ -305,7 +305,7 @@ Public Class frmYosanInput
                         If wdb.pTable.Rows.Count = 0 Then
                             seq = 0
                         Else
-                            seq = wdb.pTable(0).Item("SEQ")
+                            seq = wdb.pTable.Rows(0).Item("SEQ")
                         End If
 
                         command.Parameters.Clear()

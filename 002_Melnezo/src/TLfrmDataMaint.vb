@@ -1,0 +1,3 @@
+Public Class TLfrmDataMaint
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class TLfrmGengo
+    Inherits System.Windows.Forms.Form
+End Class

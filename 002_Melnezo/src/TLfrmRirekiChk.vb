@@ -1,0 +1,3 @@
+Public Class TLfrmRirekiChk
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class TLfrmTekiyoYo
+    Inherits System.Windows.Forms.Form
+End Class

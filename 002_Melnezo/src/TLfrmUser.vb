@@ -1,0 +1,3 @@
+Public Class TLfrmUser
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class frmMainMenu
+    Inherits System.Windows.Forms.Form
+End Class
