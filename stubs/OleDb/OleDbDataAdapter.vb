@@ -1,5 +1,6 @@
 ' Stand-in for Jet/OleDb over SQLite: data adapter and command builder. Fill, FillSchema and
 ' Update are Mono.Data.Sqlite's SqliteDataAdapter; the INSERT/UPDATE/DELETE are SqliteCommandBuilder's.
+Imports System.Data.Common
 Imports Mono.Data.Sqlite
 
 Namespace Global.System.Data.OleDb
@@ -29,15 +30,6 @@ Namespace Global.System.Data.OleDb
         Friend Function Inner() As SqliteDataAdapter
             If _inner Is Nothing Then
                 _inner = New SqliteDataAdapter(SelectCommand.ToSqlite())
-                ' Dates written by Update take the same text form as everywhere else.
-                AddHandler _inner.RowUpdating, Sub(s, e)
-                                                   For Each p As SqliteParameter In e.Command.Parameters
-                                                       If TypeOf p.Value Is DateTime Then
-                                                           p.DbType = DbType.String
-                                                           p.Value = JetSql.ToDb(p.Value)
-                                                       End If
-                                                   Next
-                                               End Sub
             End If
             Return _inner
         End Function
@@ -76,8 +68,21 @@ Namespace Global.System.Data.OleDb
             Return Opened(Function() UpdateInner(dataTable))
         End Function
 
+        ' Dates written by Update take the same text form as everywhere else. The handler goes
+        ' last, after the command builder's own.
+        Private Sub CanonDates(sender As Object, e As RowUpdatingEventArgs)
+            For Each p As SqliteParameter In e.Command.Parameters
+                If TypeOf p.Value Is DateTime Then
+                    p.DbType = DbType.String
+                    p.Value = JetSql.ToDb(p.Value)
+                End If
+            Next
+        End Sub
+
         Private Function UpdateInner(dataTable As DataTable) As Integer
             Dim da = Inner()
+            RemoveHandler da.RowUpdating, AddressOf CanonDates
+            AddHandler da.RowUpdating, AddressOf CanonDates
             If InsertCommand IsNot Nothing Then da.InsertCommand = InsertCommand.ToSqlite()
             If UpdateCommand IsNot Nothing Then da.UpdateCommand = UpdateCommand.ToSqlite()
             If DeleteCommand IsNot Nothing Then da.DeleteCommand = DeleteCommand.ToSqlite()
