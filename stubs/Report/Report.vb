@@ -130,56 +130,87 @@ Namespace jp.co.systembase.report.renderer.gdi
             Me.Pages = pages
             Document.DocumentName = pages.Template.Title
             PrintDialog.Document = Document
-            AddHandler Document.BeginPrint, AddressOf BeginPrint
+            AddHandler Document.BeginPrint, Sub() _next = 0
+            AddHandler Document.QueryPageSettings, AddressOf QueryPageSettings
             AddHandler Document.PrintPage, AddressOf PrintPage
         End Sub
 
-        Private Sub BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs)
-            _next = 0
-            Document.DefaultPageSettings.Landscape = Pages.Template.Landscape
-            For Each ps As PaperSize In Document.PrinterSettings.PaperSizes
-                If ps.Kind = PaperKind.A4 Then Document.DefaultPageSettings.PaperSize = ps
+        Private Sub QueryPageSettings(ByVal sender As Object, ByVal e As QueryPageSettingsEventArgs)
+            For Each ps As PaperSize In e.PageSettings.PrinterSettings.PaperSizes
+                If ps.Kind = PaperKind.A4 Then e.PageSettings.PaperSize = ps
             Next
         End Sub
 
+        ''' <summary>A landscape template is drawn turned on the portrait sheet: Mono's preview and print ignore
+        ''' PageSettings.Landscape. Text is drawn at points, not in rectangles, and a print (not the preview) in units of a
+        ''' point: Mono's print drops text given a rectangle and misplaces text in its default units.</summary>
         Private Sub PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
-            Draw(e.Graphics, e.MarginBounds, _next)
+            Dim c As Single = 1 ' page units per 1/100 inch
+            If Not Document.PrintController.IsPreview Then e.Graphics.PageUnit = GraphicsUnit.Point : c = 0.72F
+            Dim m As Single = e.MarginBounds.Left * c, pw As Single = e.PageBounds.Width * c, ph As Single = e.PageBounds.Height * c
+            Dim r As New RectangleF(m, m, pw - 2 * m, ph - 2 * m)
+            If Pages.Template.Landscape Then
+                e.Graphics.TranslateTransform(pw, 0)
+                e.Graphics.RotateTransform(90)
+                r = New RectangleF(m, m, ph - 2 * m, pw - 2 * m)
+            End If
+            Draw(e.Graphics, r, _next, c)
             _next += 1
             e.HasMorePages = _next < Pages.Count
         End Sub
 
-        ''' <summary>Draws page i in r (units of 1/100 inch): title and page number, the globals, then the table.</summary>
-        Private Sub Draw(ByVal g As Graphics, ByVal r As Rectangle, ByVal i As Integer)
+        ''' <summary>Draws page i in r, c page units to 1/100 inch: title and page number, the globals, then the table.</summary>
+        Private Sub Draw(ByVal g As Graphics, ByVal r As RectangleF, ByVal i As Integer, ByVal c As Single)
             Dim t As ReportTemplate = Pages.Template
             Dim page As ReportPage = Pages(i)
             Dim cols As ReportField() = If(t.Columns, New ReportField() {})
-            Dim left As New StringFormat With {.LineAlignment = StringAlignment.Center, .Trimming = StringTrimming.Character}
-            Dim right As New StringFormat(left) With {.Alignment = StringAlignment.Far}
-            Dim center As New StringFormat(left) With {.Alignment = StringAlignment.Center}
+            Dim top As Single = r.Top + 40 * c
             Using titleFont As New Font("MS Gothic", 14, FontStyle.Bold), small As New Font("MS Gothic", 9)
-                g.DrawString(t.Title, titleFont, Brushes.Black, New RectangleF(r.Left, r.Top, r.Width, 30), center)
-                g.DrawString((i + 1) & " / " & Pages.Count, small, Brushes.Black, New RectangleF(r.Left, r.Top, r.Width, 30), right)
-                g.DrawString(String.Join("　　", page.Header), small, Brushes.Black, New RectangleF(r.Left, r.Top + 35, r.Width, 40))
+                Put(g, t.Title, titleFont, r.Left + r.Width / 2, r.Top + 15 * c, StringAlignment.Center)
+                Put(g, (i + 1) & " / " & Pages.Count, small, r.Right, r.Top + 15 * c, StringAlignment.Far)
+                Dim line As String = ""
+                For Each item As String In page.Header
+                    If line <> "" AndAlso g.MeasureString(line & "　　" & item, small).Width > r.Width Then
+                        Put(g, line, small, r.Left, top, StringAlignment.Near)
+                        top += 20 * c
+                        line = ""
+                    End If
+                    line &= If(line = "", "", "　　") & item
+                Next
+                If line <> "" Then Put(g, line, small, r.Left, top, StringAlignment.Near) : top += 30 * c
             End Using
             If cols.Length = 0 Then Return
-            Dim top As Single = r.Top + If(page.Header.Count > 0, 80, 40)
             Dim lines As Integer = Math.Max(If(t.RowsPerPage > 0, t.RowsPerPage, page.Rows.Count), 1) + 1
-            Dim h As Single = Math.Min((r.Bottom - top) / lines, 40)
-            Dim total As Single = cols.Sum(Function(c) If(c.Width > 0, c.Width, 1))
-            Using font As New Font("MS Gothic", Math.Min(10, h * 0.72F * 0.6F))
-                For line As Integer = 0 To page.Rows.Count
-                    Dim x As Single = r.Left
+            Dim h As Single = Math.Min((r.Bottom - top) / lines, 40 * c)
+            Dim total As Single = cols.Sum(Function(f) If(f.Width > 0, f.Width, 1))
+            Using font As New Font("MS Gothic", Math.Min(10, h / c * 0.72F * 0.6F))
+                For row As Integer = 0 To page.Rows.Count
+                    Dim x As Single = r.Left, y As Single = top + row * h
                     For j As Integer = 0 To cols.Length - 1
                         Dim w As Single = r.Width * If(cols(j).Width > 0, cols(j).Width, 1) / total
-                        Dim cell As New RectangleF(x, top + line * h, w, h)
-                        If line = 0 Then g.FillRectangle(Brushes.Gainsboro, cell)
-                        g.DrawRectangle(Pens.Black, cell.X, cell.Y, cell.Width, cell.Height)
-                        Dim s As String = If(line = 0, cols(j).Label, page.Rows(line - 1)(j))
-                        g.DrawString(s, font, Brushes.Black, RectangleF.Inflate(cell, -3, 0),
-                                     If(line = 0, center, If(cols(j).Right, right, left)))
+                        If row = 0 Then g.FillRectangle(Brushes.Gainsboro, x, y, w, h)
+                        g.DrawRectangle(Pens.Black, x, y, w, h)
+                        Dim s As String = If(row = 0, cols(j).Label, page.Rows(row - 1)(j))
+                        Do While s.Length > 0 AndAlso g.MeasureString(s, font).Width > w - 5 * c
+                            s = s.Substring(0, s.Length - 1)
+                        Loop
+                        If row = 0 Then
+                            Put(g, s, font, x + w / 2, y + h / 2, StringAlignment.Center)
+                        ElseIf cols(j).Right Then
+                            Put(g, s, font, x + w - 4 * c, y + h / 2, StringAlignment.Far)
+                        Else
+                            Put(g, s, font, x + 2 * c, y + h / 2, StringAlignment.Near)
+                        End If
                         x += w
                     Next
                 Next
+            End Using
+        End Sub
+
+        ''' <summary>Draws s with its vertical middle at y, starting at, centred on, or ending at x.</summary>
+        Private Shared Sub Put(ByVal g As Graphics, ByVal s As String, ByVal font As Font, ByVal x As Single, ByVal y As Single, ByVal align As StringAlignment)
+            Using f As New StringFormat With {.Alignment = align, .LineAlignment = StringAlignment.Center}
+                g.DrawString(s, font, Brushes.Black, x, y, f)
             End Using
         End Sub
     End Class
@@ -194,8 +225,8 @@ Namespace jp.co.systembase.report.renderer.gdi
         Public Sub New(ByVal printer As Printer)
             _printer = printer
             Text = "印刷プレビュー　" & printer.Document.DocumentName
-            Size = New Size(900, 750)
-            StartPosition = FormStartPosition.CenterScreen
+            StartPosition = FormStartPosition.Manual
+            Bounds = Screen.PrimaryScreen.WorkingArea
             Dim bar As New FlowLayoutPanel With {.Dock = DockStyle.Top, .Height = 34}
             AddButton(bar, "印刷", Sub() PrintOut())
             AddButton(bar, "前頁", Sub() _view.StartPage = Math.Max(0, _view.StartPage - 1))
@@ -219,7 +250,9 @@ Namespace jp.co.systembase.report.renderer.gdi
         End Sub
 
         Private Sub PrintOut()
-            If _printer.PrintDialog.ShowDialog(Me) = DialogResult.OK Then _printer.Document.Print()
+            If _printer.PrintDialog.ShowDialog(Me) <> DialogResult.OK Then Return
+            _printer.Document.PrintController = New StandardPrintController() ' Mono's preview leaves its own controller set
+            _printer.Document.Print()
         End Sub
     End Class
 End Namespace
