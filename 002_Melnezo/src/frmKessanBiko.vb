@@ -118,6 +118,16 @@ Public Class frmKessanBiko
 
                     End If
                 Next
+                ' This year's codes of the book that have no remark row yet get one (会計名 is the 節).
+                sqlstr = "insert into wk決算書備考(会計名コード,会計名,目,収支,項,西暦年)"
+                sqlstr += " select 会計名コード,節,目,IIf(収支='収入',1,2),項,年度 from 会計科目マスタ where 項=? and 年度=?"
+                sqlstr += " and 会計名コード not in (select 会計名コード from wk決算書備考 where 西暦年=?)"
+                grp_command.CommandText = sqlstr
+                grp_command.Parameters.Clear()
+                grp_command.Parameters.AddWithValue("@項", wKou1)
+                grp_command.Parameters.AddWithValue("@年度", mdl_nendo + mdl_西暦開始年)
+                grp_command.Parameters.AddWithValue("@西暦年", mdl_nendo + mdl_西暦開始年)
+                grp_command.ExecuteNonQuery()
             End Using
         End Using
 
