@@ -198,6 +198,7 @@ Public Class frmPrnTukibetuSishutu
 
                         'この行と同じ(目)の最終行のSEQを抽出する
                         sqlstr = "select max(SEQ) from wk月別支出 where 目='" & fncSqlEsc(dt.Rows(iw).Item("目")) & "'"
+                        sqlstr &= " and 項='" & fncSqlEsc(dt.Rows(iw).Item("項")) & "'"
                         wdb = New clsDB(sqlstr)
                         wdb.pConn = con_ACE
                         wdb.read()
@@ -296,8 +297,7 @@ Public Class frmPrnTukibetuSishutu
                                 meigenko(13) += meigenko(jj)
                             Next
                             ' The (項) grand total is the sum of its (目) totals, not a sum of its
-                            ' own month cells. It only counts 目 groups that close before or on the
-                            ' 項's last row.
+                            ' own month cells.
                             kogunko(13) += meigenko(13)
                             meigenko(14) = mgnsk - meigenko(13) '予算残額
 
