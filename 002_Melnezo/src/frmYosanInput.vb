@@ -401,7 +401,6 @@ Public Class frmYosanInput
 
     Private Sub DgvEx1_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvEx1.CellValueChanged
         If e.RowIndex >= 0 AndAlso (e.ColumnIndex = 2 Or e.ColumnIndex = 3) Then
-            DgvEx1.EndEdit()
             DgvEx1.Rows(e.RowIndex).Cells("g比較増減").Value = fncNulRep0(DgvEx1.Rows(e.RowIndex).Cells("g予算額").Value) - fncNulRep0(DgvEx1.Rows(e.RowIndex).Cells("g前年度予算額").Value)
             Call sub合計計算()
         End If
