@@ -386,7 +386,7 @@ Public Class frmKessanBiko
 
     End Sub
 
-    Private Sub DgvEx1_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvEx1.CellValidated
+    Private Sub DgvEx1_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvEx1.CellValidated, DgvEx1.CellEndEdit
         ' Remarks go through fnc文字数で作成 with 36 in the income grid and 32 in the expense grid, then
         ' are trimmed. DBNull is left as is.
         If e.ColumnIndex = 2 And IsDBNull(DgvEx1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) = False Then
@@ -394,7 +394,7 @@ Public Class frmKessanBiko
         End If
     End Sub
 
-    Private Sub DgvEx2_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvEx2.CellValidated
+    Private Sub DgvEx2_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvEx2.CellValidated, DgvEx2.CellEndEdit
         If e.ColumnIndex = 2 And IsDBNull(DgvEx2.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) = False Then
             DgvEx2.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = fnc文字数で作成(DgvEx2.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString, 32).Trim
         End If

@@ -694,10 +694,10 @@ Public Class frmPrnNikkei
 
         pn1 = New Pen(Color.Black, 0.2)
 
-        fon上 = New Font("ＭＳ 明朝", 9)
-        fon日時 = New Font("ＭＳ 明朝", 7)
-        fon注 = New Font("ＭＳ 明朝", 8)
-        fon表題 = New Font("ＭＳ 明朝", 10)
+        fon上 = New Font("ＭＳ 明朝", 9 * 25.4F / 72, FontStyle.Regular, GraphicsUnit.World)
+        fon日時 = New Font("ＭＳ 明朝", 7 * 25.4F / 72, FontStyle.Regular, GraphicsUnit.World)
+        fon注 = New Font("ＭＳ 明朝", 8 * 25.4F / 72, FontStyle.Regular, GraphicsUnit.World)
+        fon表題 = New Font("ＭＳ 明朝", 10 * 25.4F / 72, FontStyle.Regular, GraphicsUnit.World)
         ptn = Brushes.Black
 
         tpage = 0
@@ -742,8 +742,11 @@ Public Class frmPrnNikkei
         End Using
 
         '１ミリメートルの線　
-        g.PageUnit = GraphicsUnit.Millimeter
-        Dim font日計表 As New Font("ＭＳ 明朝", 20, FontStyle.Bold)
+        ' Millimetres as world units: under PageUnit Millimeter Mono's GDI+ places text in pixels. The
+        ' fonts are sized in world units (points * 25.4 / 72) for the same reason.
+        g.PageUnit = GraphicsUnit.Pixel
+        g.ScaleTransform(g.DpiX / 25.4F, g.DpiY / 25.4F)
+        Dim font日計表 As New Font("ＭＳ 明朝", 20 * 25.4F / 72, FontStyle.Bold, GraphicsUnit.World)
 
 
         'タイトル

@@ -485,8 +485,8 @@ Public Class frmPrnTukibetuSishutu
         Dim penBlack As New Pen(Color.Black, 0.2F)
         Dim penBLACK2 As New Pen(Color.Black, 0.4F)
         Dim penWHITE As New Pen(Color.White, 0.2F)
-        Dim fontBASE2 As New Font("ＭＳ 明朝", 5, FontStyle.Bold)
-        Dim fontBASE As New Font("ＭＳ 明朝", 6, FontStyle.Bold)
+        Dim fontBASE2 As New Font("ＭＳ 明朝", 5 * 25.4F / 72, FontStyle.Bold, GraphicsUnit.World)
+        Dim fontBASE As New Font("ＭＳ 明朝", 6 * 25.4F / 72, FontStyle.Bold, GraphicsUnit.World)
         Dim brBlack As Brush = Brushes.Black
 
         ' Each PrintPage call prints the next PAGE number in turn.
@@ -526,9 +526,14 @@ Public Class frmPrnTukibetuSishutu
         End Using
 
         '印刷処理
-        g.PageUnit = System.Drawing.GraphicsUnit.Millimeter
-        Dim fontTitl As New System.Drawing.Font("ＭＳ 明朝", 16, System.Drawing.FontStyle.Bold)
-        Dim fontMida As New System.Drawing.Font("ＭＳ 明朝", 8, System.Drawing.FontStyle.Bold)
+        ' Millimetres as world units: under PageUnit Millimeter Mono's GDI+ places text in pixels. The
+        ' fonts are sized in world units (points * 25.4 / 72) for the same reason.
+        g.PageUnit = System.Drawing.GraphicsUnit.Pixel
+        ' Mono's preview ignores Landscape and hands a portrait sheet: the page is then drawn turned on it.
+        If e.PageBounds.Width < e.PageBounds.Height Then g.TranslateTransform(e.PageBounds.Width * g.DpiX / 100, 0) : g.RotateTransform(90)
+        g.ScaleTransform(g.DpiX / 25.4F, g.DpiY / 25.4F)
+        Dim fontTitl As New System.Drawing.Font("ＭＳ 明朝", 16 * 25.4F / 72, FontStyle.Bold, GraphicsUnit.World)
+        Dim fontMida As New System.Drawing.Font("ＭＳ 明朝", 8 * 25.4F / 72, FontStyle.Bold, GraphicsUnit.World)
 
         '変数の設定（今後すべてここに集中する）
         Dim sx As Integer  '品名(横)の開始位置
