@@ -151,7 +151,7 @@ Public Class frmShusiInput1
     End Sub
 
     Private Sub DgvEx1_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DgvEx1.SelectionChanged
-        If DgvEx1.Rows.Count <> 0 AndAlso DgvEx1.CurrentCell IsNot Nothing Then
+        If DgvEx1.Rows.Count <> 0 AndAlso DgvEx1.CurrentCell IsNot Nothing AndAlso DgvEx1.CurrentCell.ColumnIndex <> 0 Then
             DgvEx1.CurrentCell = DgvEx1(0, DgvEx1.CurrentRow.Index)
         End If
 

@@ -59,6 +59,13 @@ Public Class frmShusiInput3
             Button12_Click(Me, Nothing)
         End If
     End Sub
+    ''' <summary>
+    ''' Mono validates every box when a form closes and cancels the close on the first refusal; .NET
+    ''' validates none when a dialog closes.
+    ''' </summary>
+    Public Overrides Function ValidateChildren() As Boolean
+        Return True
+    End Function
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
 
