@@ -82,23 +82,36 @@ Public Module TestSupport
         mdl_conn = "Provider=""Microsoft.Jet.OLEDB.4.0"";Data Source=""" & kaikeiMdb & """;"
     End Sub
 
+    ''' <summary>
+    ''' A new, closed connection on mdl_conn, of the program's OleDb stand-in (stubs/OleDb). Here the name
+    ''' OleDbConnection alone is ambiguous: System.Data has one too, so the object is late-bound.
+    ''' </summary>
+    Public Function Connection() As Object
+        Return Activator.CreateInstance(GetType(clsDB).GetProperty("pConn").PropertyType, mdl_conn)
+    End Function
+
     ''' <summary>Runs one of the database's statements (test data, checks).</summary>
     Public Function Sql(text As String) As DataTable
         Dim db As New clsDB(text)
-        db.pConn = New OleDb.OleDbConnection(mdl_conn)
+        db.pConn = Connection()
         db.read()
         Return db.pTable
     End Function
 
     ''' <summary>Runs a statement that changes the database (test data).</summary>
     Public Sub Exec(text As String, ParamArray values() As Object)
-        Using cn As New OleDb.OleDbConnection(mdl_conn), cmd As New OleDb.OleDbCommand(text, cn)
+        Dim cn = Connection()
+        Try
+            Dim cmd = cn.CreateCommand()
+            cmd.CommandText = text
             For Each v In values
                 cmd.Parameters.AddWithValue("?", v)
             Next
             cn.Open()
             cmd.ExecuteNonQuery()
-        End Using
+        Finally
+            cn.Dispose()
+        End Try
     End Sub
 
     ''' <summary>Calls a form's private event handler as the control would.</summary>
