@@ -9,7 +9,7 @@ passed=0; failed=0; status=0
 run() { # $1 test folder, rest: environment
   local dir=tests/$1/bin/Debug/net48 out
   shift
-  out=$(cd "$dir" && env "$@" xvfb-run -a -s "-screen 0 1280x1024x24" mono ./xunit.console.exe "$PWD/$(ls *.Tests.dll)" -noshadow -noappdomain 2>&1)
+  out=$(cd "$dir" && env "$@" timeout 1500 xvfb-run -a -s "-screen 0 1280x1024x24" mono ./xunit.console.exe "$PWD/$(ls *.Tests.dll)" -noshadow -noappdomain 2>&1)
   local rc=$?
   echo "$out"
   local line=$(echo "$out" | grep -E "Total: [0-9]+" | tail -1)

@@ -79,7 +79,7 @@ Public Class StartTests
     <Fact>
     Public Sub YearSwitchCarriesTheMastersAndMovesThePeriod()
         Dim menu As New frmMainMenu
-        menu.subInit(Today)
+        menu.Show()   ' Its Load sets up the year from today
         Dim year = mdl_nendo + mdl_西暦開始年
         Exec("insert into 会計科目マスタ values(4,'100001','一般会計','一般会計','消耗品費','','支出','しない','','1',?)", year)
         Using boxes As New Dialogs(Sub(f)
@@ -89,6 +89,7 @@ Public Class StartTests
                                    End Sub)
             Handler(menu, "Button17_Click")
         End Using
+        menu.Close()
         Assert.Equal(year + 1, mdl_nendo + mdl_西暦開始年)
         Assert.Equal(New Date(year + 1, mdl_startMonth, 1), mdl_dateStart)
         Assert.Equal(mdl_gengo + " " & mdl_nendo & "年度データ", menu.lbl入力年度.Text)

@@ -25,16 +25,30 @@ Public Class Dialogs
             Dim text = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             If text IsNot Nothing Then
                 Messages.Add(CStr(text.GetValue(f)))
-                Dim buttons = CType(f.GetType().GetField("msgbox_buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), MessageBoxButtons)
-                If Answers.Count > 0 Then
-                    f.DialogResult = Answers.Dequeue()
-                ElseIf buttons = MessageBoxButtons.YesNo OrElse buttons = MessageBoxButtons.YesNoCancel Then
-                    f.DialogResult = DialogResult.Yes
-                Else
-                    f.DialogResult = DialogResult.OK
-                End If
+                ' The box's buttons stand in the order of its MessageBoxButtons (Yes/OK first, Cancel last);
+                ' the answer is clicked, as the user would.
+                Dim buttons = CType(f.GetType().GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Button()).Where(Function(b) b IsNot Nothing).ToArray()
+                Dim answer = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.Yes)
+                Select Case answer
+                    Case DialogResult.No, DialogResult.Retry : buttons(1).PerformClick()
+                    Case DialogResult.Cancel : buttons.Last().PerformClick()
+                    Case Else : buttons(0).PerformClick()
+                End Select
             ElseIf f.Modal AndAlso f.Visible AndAlso m_Seen.Add(f) Then
-                If OnForm IsNot Nothing Then OnForm(f) Else f.Close()
+                ' Worked from the message queue, so that the timer goes on ticking for the boxes it opens.
+                ' An exception there is kept among the messages, and the form closed.
+                If OnForm Is Nothing Then
+                    f.Close()
+                Else
+                    f.BeginInvoke(Sub()
+                                      Try
+                                          OnForm(f)
+                                      Catch ex As Exception
+                                          Messages.Add(ex.ToString())
+                                          f.Close()
+                                      End Try
+                                  End Sub)
+                End If
             End If
         Next
     End Sub
