@@ -53,8 +53,15 @@ Public Class Dialogs
         Next
     End Sub
 
+    ''' <summary>
+    ''' Also disposes the forms it was handed: the program leaves a closed dialog to the finalizer,
+    ''' where Mono detaches it from its owner and can crash in GDI+.
+    ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         m_Timer.Dispose()
+        For Each f In m_Seen
+            f.Dispose()
+        Next
     End Sub
 End Class
 
