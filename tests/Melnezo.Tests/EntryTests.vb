@@ -20,38 +20,18 @@ Public Class EntryTests
         Next
     End Sub
 
-    ''' <summary>
-    ''' Answers the dialogs, working each modal form with its action once its own loop runs (so that
-    ''' the forms it opens are answered too), and disposes them at the end: Mono's finalizer of an owned
-    ''' form lays out its finalized owner and hangs the process's exit.
-    ''' </summary>
+    ''' <summary>Answers the dialogs; each modal form goes to the action given for its type, or is closed. Opened lists their types.</summary>
     Private Class Screens
         Inherits Dialogs
-        Implements IDisposable
-        Public ReadOnly Seen As New List(Of Form)
+        Public ReadOnly Opened As New List(Of Type)
         Public ReadOnly Work As New Dictionary(Of Type, Action(Of Form))
 
         Public Sub New()
             OnForm = Sub(f)
-                         Seen.Add(f)
+                         Opened.Add(f.GetType())
                          Dim act As Action(Of Form) = Nothing
-                         If Work.TryGetValue(f.GetType(), act) Then
-                             f.BeginInvoke(Sub() act(f))
-                         Else
-                             f.Close()
-                         End If
+                         If Work.TryGetValue(f.GetType(), act) Then act(f) Else f.Close()
                      End Sub
-        End Sub
-
-        Public Function Opened(t As Type) As Integer
-            Return Seen.Where(Function(f) f.GetType() Is t).Count()
-        End Function
-
-        Public Overloads Sub Dispose() Implements IDisposable.Dispose
-            For Each f In Enumerable.Reverse(Seen)
-                f.Dispose()
-            Next
-            MyBase.Dispose()
         End Sub
     End Class
 
@@ -98,7 +78,7 @@ Public Class EntryTests
             sub収支入力()
             Assert.Equal({"日付入力が範囲外です。" & vbCrLf & "2024/04/01～2025/04/30が有効です。"}, s.Messages)
             ' F1 with rows flagged for the 調書 opens its print.
-            Assert.Equal(1, s.Opened(GetType(frmPrnChosho)))
+            Assert.Equal(1, s.Opened.Where(Function(t) t Is GetType(frmPrnChosho)).Count())
         End Using
         Assert.Equal({"1|1|2024|6|2024/05/10|110101|収入|一般会計|授業料|授業料|授業料 ５月分||32280|0|1|令和",
                       "2|1|2024|6|2024/05/12|120101|支出|一般会計|需用費|消耗品費|コピー用紙|文具店|0|5400|1|令和"},
@@ -206,7 +186,7 @@ Public Class EntryTests
             Dim search As New frmShusi修正検索
             search.ShowDialog()
             Assert.Equal({"収入額合計 : 0" & vbCrLf & "支出額合計 : 6,600"}, s.Messages)
-            Assert.Equal(1, s.Opened(GetType(frmPrnChosho)))
+            Assert.Equal(1, s.Opened.Where(Function(t) t Is GetType(frmPrnChosho)).Count())
         End Using
         ' The year's three rows listed, its two expenses found and handed to net banking.
         Assert.Equal((3, 22), (listed, handed))
