@@ -409,13 +409,13 @@ Public Class frmPrnChosho
         '----------------------------------------------------------------------------------
         '       フォント制作
 
-        Dim prFont21 As New Font("ＭＳ 明朝", 11)
-        Dim prFont22 As New Font("ＭＳ 明朝", 8)
-        Dim prFont24 As New Font("ＭＳ 明朝", 9)
-        Dim prFont25 As New Font("ＭＳ 明朝", 10)
-        Dim prFont23 As New Font("ＭＳＰ 明朝", 9)
-        Dim prFont9 As New Font("ＭＳ 明朝", 12)
-        Dim prFont91 As New Font("ＭＳ 明朝", 14)
+        Dim prFont21 As New Font("ＭＳ 明朝", 11 * 25.4F / 72, FontStyle.Regular, GraphicsUnit.World)
+        Dim prFont22 As New Font("ＭＳ 明朝", 8 * 25.4F / 72, FontStyle.Regular, GraphicsUnit.World)
+        Dim prFont24 As New Font("ＭＳ 明朝", 9 * 25.4F / 72, FontStyle.Regular, GraphicsUnit.World)
+        Dim prFont25 As New Font("ＭＳ 明朝", 10 * 25.4F / 72, FontStyle.Regular, GraphicsUnit.World)
+        Dim prFont23 As New Font("ＭＳＰ 明朝", 9 * 25.4F / 72, FontStyle.Regular, GraphicsUnit.World)
+        Dim prFont9 As New Font("ＭＳ 明朝", 12 * 25.4F / 72, FontStyle.Regular, GraphicsUnit.World)
+        Dim prFont91 As New Font("ＭＳ 明朝", 14 * 25.4F / 72, FontStyle.Regular, GraphicsUnit.World)
 
         '---------------------------------------------------------------------------------
         '       ブラシクリエイト
@@ -500,7 +500,10 @@ Public Class frmPrnChosho
         '-------------------------------------------------------------------------------------
         'Ａ４に対するセンチ指定
 
-        g.PageUnit = GraphicsUnit.Millimeter
+        ' Millimetres as world units: under PageUnit Millimeter Mono's GDI+ places text in pixels. The
+        ' fonts are sized in world units (points * 25.4 / 72) for the same reason.
+        g.PageUnit = GraphicsUnit.Pixel
+        g.ScaleTransform(g.DpiX / 25.4F, g.DpiY / 25.4F)
 
         '---------------------------------
         '座標制作
@@ -508,7 +511,7 @@ Public Class frmPrnChosho
         Dim Zx1 As Integer = 30
 
         Dim Zy2 As Integer = 180
-        Dim myFont1 As Font = New Font("ＭＳ 明朝", 20)
+        Dim myFont1 As Font = New Font("ＭＳ 明朝", 20 * 25.4F / 72, FontStyle.Regular, GraphicsUnit.World)
 
         ' The sign of the first row sets wKingakuﾏｲﾅｽ, which selects one of four layouts: black
         ' forms for income and expense, red forms for 戻出 and 戻入. The detail loop below repeats the
@@ -884,7 +887,7 @@ Public Class frmPrnChosho
         End If
 
         Dim cnt1 As Integer = 0
-        Dim prFont2 As New Font("ＭＳ 明朝", 12)
+        Dim prFont2 As New Font("ＭＳ 明朝", 12 * 25.4F / 72, FontStyle.Regular, GraphicsUnit.World)
         For val2 As Integer = 0 To dt.Rows.Count - 1
 
             If Not IsDBNull(dt.Rows(val2).Item("項")) Then

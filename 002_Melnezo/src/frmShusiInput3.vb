@@ -365,9 +365,9 @@ Public Class frmShusiInput3
                 txt支払先.Select()
                 txt支払先.SelectAll()
                 If w.prSentaku = True Then
-                    ' After a pick, TAB moves focus on. For the code box this triggers its
-                    ' Validating, which loads 項/目/節/収支.
-                    SendKeys.Send("{TAB}")
+                    ' After a pick, focus moves on as TAB does (Mono's SendKeys reaches no window). For
+                    ' the code box this triggers its Validating, which loads 項/目/節/収支.
+                    Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
                 End If
             Case "txtコード"
                 Dim w As New frmSelect
@@ -380,7 +380,7 @@ Public Class frmShusiInput3
                 txtコード.Select()
                 txtコード.SelectAll()
                 If w.prSentaku = True Then
-                    SendKeys.Send("{TAB}")
+                    Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
                 End If
         End Select
     End Sub

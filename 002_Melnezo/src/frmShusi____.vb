@@ -334,7 +334,7 @@ Public Class frmShusi修正検索
                     cmb元号.Items.Add(cnDB.pTable.Rows(i).Item("元号"))
                 Next
                 If tbl16.Rows.Count <= 0 Then
-                    MessageBox.Show(cmb元号.Text + mdl_nendo.ToString() & "年度のデータはありません", "データチェック")
+                    MessageBox.Show(mdl_gengo + mdl_nendo.ToString() & "年度のデータはありません", "データチェック")
                 End If
             End If
         End Using

@@ -35,20 +35,27 @@ Public Class EntryTests
         End Sub
     End Class
 
+    ''' <summary>Runs one of a form's private handlers as a box raises it.</summary>
+    Private Shared Sub Raise(form As Form, name As String, box As Control, e As EventArgs)
+        form.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {box, e})
+    End Sub
+
     ''' <summary>Runs a text box's Validating handler as leaving the box does; False when it refuses.</summary>
     Private Shared Function Leave(form As Form, box As Control) As Boolean
         Dim e As New CancelEventArgs
-        form.GetType().GetMethod("txt_Validating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {box, e})
+        Raise(form, "txt_Validating", box, e)
         Return Not e.Cancel
     End Function
 
-    ''' <summary>Types one row into frmShusiInput3: date, code (leaving it fills 項/目/節/収支), 摘要, payee, amount.</summary>
+    ''' <summary>Types one row into frmShusiInput3: date, code unless picked (leaving it fills 項/目/節/収支), 摘要, payee, amount.</summary>
     Private Shared Sub Type(f As frmShusiInput3, nen As String, tsuki As String, hi As String, code As String, tekiyo As String, payee As String, amount As String)
         f.txt年.Text = nen
         f.txt月.Text = tsuki
         f.txt日.Text = hi
-        f.txtコード.Text = code
-        Leave(f, f.txtコード)
+        If code <> "" Then
+            f.txtコード.Text = code
+            Leave(f, f.txtコード)
+        End If
         f.txt摘要.Text = tekiyo
         f.txt支払先.Text = payee
         Dim box = If(f.txt収支.Text = "収入", f.txt収入額, f.txt支出額)
@@ -62,8 +69,22 @@ Public Class EntryTests
 
     <Fact>
     Public Sub M1_EntersAnIncomeAndAnExpenseRow_RefusesADateOutsideTheYear()
+        ' A user whose 権限 is 一般会計 sees that book alone, and its codes alone in the code picker.
+        mdl_Auth = "一般会計"
+        Exec("insert into 同一通帳管理 (項１, 項, 年度) values (?, ?, ?)", "2", "特別会計", 2024)
+        Exec("insert into 会計科目マスタ (会計名コード, 会計名, 項, 目, 節, 収支, 項１, 年度) values ('210101', '寄付金', '特別会計', '寄付金', '寄付金', '収入', '2', 2024)")
+        Dim books As Integer, codes As String = Nothing, filled As String = Nothing
         Using s As New Screens()
-            s.Work(GetType(frmShusiInput1)) = Sub(f) Handler(f, "Button1_Click")
+            s.Work(GetType(frmShusiInput1)) = Sub(f)
+                                                  books = CType(f, frmShusiInput1).DgvEx1.Rows.Count
+                                                  Handler(f, "Button1_Click")
+                                              End Sub
+            s.Work(GetType(frmSelect)) = Sub(f)
+                                             Dim p = CType(f, frmSelect)
+                                             codes = String.Join(",", p.DgvEx1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value))
+                                             p.DgvEx1.CurrentCell = p.DgvEx1(0, 1)
+                                             Handler(p, "Button1_Click")
+                                         End Sub
             s.Work(GetType(frmShusiInput3)) =
                 Sub(f)
                     Dim e = CType(f, frmShusiInput3)
@@ -71,11 +92,16 @@ Public Class EntryTests
                     Handler(e, "Button12_Click")
                     Type(e, "6", "5", "10", "110101", "授業料 ５月分", "", "32,280")
                     Handler(e, "Button12_Click")
-                    Type(e, "6", "5", "12", "120101", "コピー用紙", "文具店", "5400")
+                    ' F5 in the code box: the code picked, focus moves on and the box's Validating fills 項/目/節/収支.
+                    Raise(e, "txt_Enter", e.txtコード, EventArgs.Empty)
+                    Handler(e, "Button5_Click")
+                    filled = e.txt収支.Text & " " & e.lbl目.Text & " " & e.Button12.Enabled
+                    Type(e, "6", "5", "12", "", "コピー用紙", "文具店", "5400")
                     Handler(e, "Button12_Click")
                     Handler(e, "Button1_Click")
                 End Sub
             sub収支入力()
+            Assert.Equal((1, "110101,120101", "支出 需用費 True"), (books, codes, filled))
             Assert.Equal({"日付入力が範囲外です。" & vbCrLf & "2024/04/01～2025/04/30が有効です。"}, s.Messages)
             ' F1 with rows flagged for the 調書 opens its print.
             Assert.Equal(1, s.Opened.Where(Function(t) t Is GetType(frmPrnChosho)).Count())
@@ -122,6 +148,40 @@ Public Class EntryTests
         Assert.Empty(Sql("select * from 会計管理").Rows)
         Assert.Equal({"収支データ入力の削除|(項:一般会計)(目:需用費)(節:消耗品費)(伝票番号:3)(年月日:2024/05/12)(収支:支出)(金額:5,400)(摘要:コピー用紙 Ａ４)を削除　理由→二重入力|admin"},
                      Rows("select 処理名, 内容, ユーザー from 処理履歴"))
+    End Sub
+
+    <Fact>
+    Public Sub M1_LeavingWithFlaggedRows_DrawsTheir調書_TitleWhereThePageSays_AndClearsTheFlags()
+        Ledger(1, 1, New Date(2024, 5, 12), "120101", "需用費", "消耗品費", "支出", "コピー用紙", "文具店", 5400)
+        Ledger(2, 2, New Date(2024, 5, 20), "120101", "需用費", "消耗品費", "支出", "トナー", "文具店", 1200)
+        Exec("update 会計管理 set 支出調書 = 1")
+        Exec("insert into 書式決裁者マスタ values (2, '校長', '教頭', '事務長', '', '', '', '')")
+        ' The pages of the 支出 preview drawn at 100 dpi, and the ink found where the title stands (x 82-130 mm, y 20-28 mm).
+        Dim inked As New List(Of Boolean)
+        Using s As New Screens()
+            s.Work(GetType(frmShusiInput3)) = Sub(f) Handler(f, "Button1_Click")
+            s.Work(GetType(frmPrnChosho)) = Sub(f) Handler(f, "Button1_Click")
+            s.Work(GetType(PrintPreviewDialog)) =
+                Sub(f)
+                    Dim ctl As New Drawing.Printing.PreviewPrintController
+                    Dim doc = CType(f, PrintPreviewDialog).Document
+                    doc.PrintController = ctl
+                    doc.Print()
+                    For Each page In ctl.GetPreviewPageInfo()
+                        Using bmp As New Drawing.Bitmap(827, 1169), g = Drawing.Graphics.FromImage(bmp)
+                            g.Clear(Drawing.Color.White)
+                            g.DrawImage(page.Image, 0, 0, 827, 1169)
+                            inked.Add(Enumerable.Range(323, 190).Any(Function(x) Enumerable.Range(79, 31).Any(Function(y) bmp.GetPixel(x, y).R < 128)))
+                        End Using
+                    Next
+                    f.Close()
+                End Sub
+            Dim entry As New frmShusiInput3
+            entry.ShowDialog()
+            Assert.Empty(s.Messages)
+        End Using
+        Assert.Equal({True, True}, inked)
+        Assert.Equal({"0", "0"}, Rows("select 支出調書 from 会計管理"))
     End Sub
 
     <Fact>
@@ -192,6 +252,15 @@ Public Class EntryTests
         Assert.Equal((3, 22), (listed, handed))
         Assert.Equal({"2|6000|1"}, Rows("select SEQ, 支出額, 支出調書 from 会計管理 where 支出額 <> 1200 and 支出調書 = 1"))
         Assert.Equal({"収支データ入力|No: 2を更新(支出額:5400 → 6,000)"}, Rows("select 処理名, 内容 from 処理履歴"))
+    End Sub
+
+    <Fact>
+    Public Sub M4_AYearWithoutRows_IsReportedWithItsEra()
+        Using s As New Screens()
+            Dim search As New frmShusi修正検索
+            search.ShowDialog()
+            Assert.Equal({"令和6年度のデータはありません"}, s.Messages)
+        End Using
     End Sub
 
     <Fact>
