@@ -33,7 +33,7 @@ Public Class frmChoshoSeetei
         db.pConn = mdl_connection
         db.read()
         dtb = db.pTable
-        DgvEx1.Rows.Add(dtb.Rows.Count)
+        If dtb.Rows.Count > 0 Then DgvEx1.Rows.Add(dtb.Rows.Count)
         For i As Integer = 0 To dtb.Columns.Count - 1
             DgvEx1.Columns(i).DefaultCellStyle.Font = New Font("ＭＳ ゴシック", 11)
         Next

@@ -255,10 +255,13 @@ Public Class EntryTests
     End Sub
 
     <Fact>
-    Public Sub M4_AYearWithoutRows_IsReportedWithItsEra()
+    Public Sub AYearWithoutData_M4SaysSoWithTheEra_M9ListsNoBook()
+        Exec("delete from 同一通帳管理")
         Using s As New Screens()
             Dim search As New frmShusi修正検索
             search.ShowDialog()
+            Dim choices As New frmChoshoSeetei
+            choices.ShowDialog()
             Assert.Equal({"令和6年度のデータはありません"}, s.Messages)
         End Using
     End Sub
