@@ -161,8 +161,8 @@ Public Class frmCSVIO
             End If
         End If
 
-        StrFileName = "\会計管理IO.csv"
-        StrFileNameMstr = "\会計管理MstrIO.csv"
+        StrFileName = Path.DirectorySeparatorChar & "会計管理IO.csv"
+        StrFileNameMstr = Path.DirectorySeparatorChar & "会計管理MstrIO.csv"
         StrFileName = lblFileName.Text() & StrFileName
         StrFileNameMstr = lblFileName.Text() & StrFileNameMstr
         If Rdo01out.Checked = True Then

@@ -346,7 +346,7 @@ Public Class frmCsvIn
                         Dim splitLine() As String
                         splitLine = line.Split(",")
 
-                        ' At least 28 fields are required. Field 16 is skipped, and SEQ is
+                        ' At least 29 fields are required. Field 16 is skipped, and SEQ is
                         ' assigned here instead.
                         If splitLine(0) = "年度" Then
                         Else
@@ -408,6 +408,7 @@ Public Class frmCsvIn
                             Rows("伝番") = splitLine(26)
                             '西暦年度
                             Rows("西暦年度") = splitLine(27)
+                            Rows("摘要2") = splitLine(28)
 
                             '年度
                             If Rows("西暦年度") = mdl_西暦開始年 + mdl_nendo Then

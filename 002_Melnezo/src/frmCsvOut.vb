@@ -51,7 +51,7 @@ Public Class frmCsvOut
 
                     If wDB.pTable.Rows.Count > 0 Then
                         ' An existing file with the same name is overwritten, not appended to.
-                        Using csv As StreamWriter = New StreamWriter(selFol & "\" & csvFileName & ".csv", False, Encoding.GetEncoding("shift_jis"))
+                        Using csv As StreamWriter = New StreamWriter(selFol & Path.DirectorySeparatorChar & csvFileName & ".csv", False, Encoding.GetEncoding("shift_jis"))
                             For i = 0 To wDB.pTable.Rows.Count - 1
                                 Dim sLine As String = ""
                                 ' The header comes from the table's columns and is written only

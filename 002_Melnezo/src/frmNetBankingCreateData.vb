@@ -517,7 +517,7 @@ Public Class frmNetBankingCreateData
             If furikomiTable.Rows.Count > 0 Then
                 ' An existing file with the same name is overwritten, and the text is written in
                 ' Shift_JIS.
-                Using objWriter As New System.IO.StreamWriter(filPath & "\" & FileName & ".txt", False, System.Text.Encoding.GetEncoding("shift_jis"))
+                Using objWriter As New System.IO.StreamWriter(filPath & Path.DirectorySeparatorChar & FileName & ".txt", False, System.Text.Encoding.GetEncoding("shift_jis"))
                     Dim Rd As String = ""
                     '振込処理データの数繰り返し作成 (データレコード)
                     For D_Row = 0 To furikomiTable.Rows.Count - 1
@@ -671,7 +671,7 @@ Public Class frmNetBankingCreateData
 
                     Dim Sisyutsugaku_Goukei As Decimal = furikomiTable.AsEnumerable().Sum(
                         Function(x)
-                            Return CDec(x("sisyutsugaku"))
+                            Return CDec(x("furikomiKingaku"))
                         End Function)
                     Dim SisyutsugakuGoukei As String = fncZeroLeftOrRight(LeftRightEnum.Right, Sisyutsugaku_Goukei.ToString, 12)
                     T_Rd.Append(SisyutsugakuGoukei)
