@@ -330,8 +330,9 @@ Public Class frmNetBankingCreateData
             Return
         End If
 
-        ' Only cells the user actually changed are checked. Leaving an unchanged cell passes.
-        If dgv.IsCurrentCellDirty = True Then
+        ' Only a cell being edited is checked (Mono never marks it dirty). Leaving a cell not
+        ' edited passes.
+        If dgv.IsCurrentCellDirty OrElse dgv.IsCurrentCellInEditMode Then
             '更新後、再度値を変更し、
             'フォーカスが外れた場合にも対応するため、
             '現在のデータがこのセルのデータか調べている
@@ -387,15 +388,15 @@ Public Class frmNetBankingCreateData
         End If
         foundRow = CType(_bindingsorce.Current, DataRowView).Row
         ' A DBNull value gives an empty string here.
-        sKey = dgv(e.ColumnIndex, e.RowIndex).Value.ToString
+        sKey = dgv(e.ColumnIndex, e.RowIndex).EditedFormattedValue.ToString
         Select Case dgv.Columns(e.ColumnIndex).Name
             Case "Tesuuryou"
                 If String.IsNullOrWhiteSpace(sKey) Then
                     foundRow.Item("Tesuuryou") = 0
                 Else
-                    ' The grid has already written the new fee into the row, so this reads the
-                    ' edited value.
-                    foundRow.Item("furikomiKingaku") = CDec(foundRow.Item("sisyutsugaku")) - CDec(foundRow.Item("Tesuuryou"))
+                    ' The fee is taken from the edited text: Mono writes it into the row only after
+                    ' this event.
+                    foundRow.Item("furikomiKingaku") = CDec(foundRow.Item("sisyutsugaku")) - CDec(sKey)
                     If CDec(foundRow.Item("sisyutsugaku")) >= 30000 AndAlso CDec(foundRow.Item("furikomiKingaku")) < 30000 Then
                         '手数料の引き額の場合警告色に変更
                         dgv(e.ColumnIndex, e.RowIndex).Style = _keikokuCellStyle
