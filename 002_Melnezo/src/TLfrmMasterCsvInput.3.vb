@@ -573,6 +573,42 @@ Partial Public Class TLfrmMasterCsvInput
     End Sub
 End Class
 Partial Public Class TLfrmMasterCsvInput
+    ''' <summary>
+    ''' チェックした行の取込を実行する（３行目：摘要マスタ、７行目：決裁者マスタ）
+    ''' </summary>
     Private Sub 処理開始()
+        If CheckBox3.Checked Then Kakn500tbl_インポート()
+        If CheckBox7.Checked Then Komok500tbl_インポート()
+    End Sub
+
+    Private Sub TLfrmMasterCsvInput_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        txt取込年度.Text = mdl_nendo
+        TxFilePath.Text = Application.StartupPath & Path.DirectorySeparatorChar
+        For Each c As Control In GroupBox2.Controls
+            If c.Name.StartsWith("TxFile") Then c.Text = ""
+        Next
+        TxFileName3.Text = "Kakn500.csv"
+        TxFileName7.Text = "Komok500.csv"
+    End Sub
+
+    ''' <summary>
+    ''' 参照：フォルダを選び、そこにファイルがある行をチェックする
+    ''' </summary>
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        If FolderBrowserDialog1.ShowDialog(Me) = DialogResult.OK Then
+            TxFilePath.Text = FolderBrowserDialog1.SelectedPath.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar
+            CheckBox3.Checked = File.Exists(TxFilePath.Text & TxFileName3.Text)
+            CheckBox7.Checked = File.Exists(TxFilePath.Text & TxFileName7.Text)
+        End If
+    End Sub
+
+    Private Sub TLfrmMasterCsvInput_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        Select Case e.KeyCode
+            Case Keys.F1
+                Button15_Click(Me, Nothing)
+            Case Keys.F12
+                Button12.Select()
+                Button12_Click(Me, Nothing)
+        End Select
     End Sub
 End Class

@@ -8,6 +8,7 @@ Public Class frmTekiyoM
     Dim wTable As New DataTable
     Dim wdb As clsDB
     Dim wRowNo As Integer '現在作業しているセルのある行番号
+    Protected pTableName As String = "摘要マスタ" '編集するテーブル（TLfrmTekiyoYoは摘要マスタ予算）
 
     Private Sub frmTekiyoM_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
@@ -41,7 +42,7 @@ Public Class frmTekiyoM
 
     Private Sub sub摘要表示()
         ' DataGridViewとかに表示するデータのSELECT文を文字列で用意しておく
-        sqlstr = "select 摘要コード,摘要 from 摘要マスタ order by 摘要コード"
+        sqlstr = "select 摘要コード,摘要 from " & pTableName & " order by 摘要コード"
 
         wdb = New clsDB(sqlstr)
         wdb.pConn = mdl_connection
