@@ -784,7 +784,7 @@ Partial Class TLfrmMasterCsvInput
         Me.CheckBox7.Name = "CheckBox7"
         Me.CheckBox7.Size = New System.Drawing.Size(300, 20)
         Me.CheckBox7.TabIndex = 6
-        Me.CheckBox7.Text = "ｘｘｘｘｘマスタ (ｘｘｘｘ500.tbl)"
+        Me.CheckBox7.Text = "決裁者マスタ (Komok500.tbl)"
         Me.CheckBox7.UseVisualStyleBackColor = True
         '
         'CheckBox6
@@ -824,7 +824,7 @@ Partial Class TLfrmMasterCsvInput
         Me.CheckBox3.Name = "CheckBox3"
         Me.CheckBox3.Size = New System.Drawing.Size(300, 20)
         Me.CheckBox3.TabIndex = 2
-        Me.CheckBox3.Text = "ｘｘｘｘｘマスタ (ｘｘｘｘ500.tbl)"
+        Me.CheckBox3.Text = "摘要マスタ (Kakn500.tbl)"
         Me.CheckBox3.UseVisualStyleBackColor = True
         '
         'CheckBox2
