@@ -172,8 +172,8 @@ Partial Public Class TLfrmMasterCsvInput
 
                 ' This scan rewrites the line so that commas inside quoted fields do not split it.
                 ' A quote opens a field only when it directly follows a comma, so the first field
-                ' is never treated as quoted. For example, a,"x,y",b becomes a,"x@split@y",b,
-                ' which Split turns into three fields: a, "x@split@y" and b.
+                ' is never treated as quoted. For example, a,"x,y",b becomes a,"xsplity",b,
+                ' which Split turns into three fields: a, "xsplity" and b.
                 For j = 1 To Len(bufferString)
                     i += 1
                     If Mid(bufferString, j, 2).ToString = leftQ.ToString Then
@@ -194,7 +194,7 @@ Partial Public Class TLfrmMasterCsvInput
                         Next
                         ' Commas inside the quoted text are swapped for a marker so that the Split
                         ' below does not cut the field.
-                        wrkSplitL = Replace(wrkSplit, ",", "@split@")
+                        wrkSplitL = Replace(wrkSplit, ",", "split")
                         wrkSplit = ""
                         wrkS += wrkSplitL
                         wrkSplitL = ""
@@ -705,6 +705,7 @@ Partial Public Class TLfrmMasterCsvInput
             ' This point is reached only when every line was read and written with no exception.
             TxFileCpyMsg7.Text = "取込処理 終了"
             TxFileCpyMsg7.Refresh()
+            Return True
 
         Catch ex As System.IO.DriveNotFoundException
             MsgBox(TxFilePath.Text & vbLf & vbLf & "ドライブが見つかりませんでした。", vbInformation, "確認")

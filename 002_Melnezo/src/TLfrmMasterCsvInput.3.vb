@@ -66,6 +66,8 @@ Partial Public Class TLfrmMasterCsvInput
             wBuf_STR += "DELETE * FROM 摘要マスタ"
             Dim wCMD As New OleDbCommand(wBuf_STR, wCN)
             wCMD.ExecuteNonQuery()
+            wCMD.CommandText = "DELETE FROM CSV_Import_WKTable"
+            wCMD.ExecuteNonQuery()
 
             wStr1 = ""
             wStr1 = wStreamReader.ReadLine()
@@ -184,7 +186,7 @@ Partial Public Class TLfrmMasterCsvInput
 
                                     wTRDATE = Date.Parse(wNG_TXT)
                                 Else
-                                    wTRDATE = ""
+                                    wTRDATE = Nothing
                                 End If
 
                             Case 5
@@ -502,6 +504,7 @@ Partial Public Class TLfrmMasterCsvInput
 
             TxFileCpyMsg3.Text = "取込処理 終了"
             TxFileCount3.Refresh()
+            Return True
 
         Catch ex As System.IO.DriveNotFoundException ' ドライブが無かった場合のエラーをキャッチ   
             MsgBox(TxFilePath.Text & vbLf & vbLf & "ドライブが見つかりませんでした。", MsgBoxStyle.Information, "確認")

@@ -11,10 +11,22 @@ Public Class AdminTests
         m.subInit(New Date(2025, 6, 1))
     End Sub
 
-    ''' <summary>Clicks a menu button; work is handed the screen it opens (shown modally).</summary>
+    ''' <summary>
+    ''' Clicks a menu button; work is handed the screen it opens (shown modally), from the screen's own
+    ''' message loop so that the message boxes it raises are answered. The screen is closed after.
+    ''' </summary>
     Private Shared Function Menu(button As String, work As Action(Of Form)) As List(Of String)
-        Using d As New Dialogs(work)
+        Dim err As Exception = Nothing
+        Using d As New Dialogs(Sub(f) f.BeginInvoke(New Action(Sub()
+                                                                   Try
+                                                                       work(f)
+                                                                   Catch ex As Exception
+                                                                       err = ex
+                                                                   End Try
+                                                                   f.Close()
+                                                               End Sub)))
             Handler(New TLfrmMenu, button & "_Click")
+            If err IsNot Nothing Then Throw New Exception("in the screen", err)
             Return d.Messages
         End Using
     End Function
@@ -44,12 +56,13 @@ Public Class AdminTests
         Start()
         Exec("insert into 同一通帳管理 (項１,項,同一通帳管理,年度) values (?,?,?,?)", "1", "一般会計", "しない", 2025)
         Dim books As List(Of String) = Nothing
-        Menu("Button3", Sub(f)
+        Dim saved = Menu("Button3", Sub(f)
                             books = CType(CType(f, TLfrmUser).g権限.DataSource, List(Of String))
                             Table(f).Rows.Add("taro", "pw12345", "一般会計")
                             Handler(f, "Button12_Click")
                         End Sub)
         Assert.Equal({"", "一般会計"}, books)
+        Assert.Empty(saved)
         Using login As New frmログイン, d As New Dialogs()
             login.txtUser.Text = "taro"
             login.txtPass.Text = "pw12345"
@@ -66,7 +79,7 @@ Public Class AdminTests
         Exec("insert into 摘要マスタ values(?,?)", 1, "通常の摘要")
         Menu("Button4", Sub(f)
                             Table(f).Rows.Add(1, "予算の摘要")
-                            Handler(f, "Button12_Click")
+                            CType(f.Controls("Button12"), Button).PerformClick()
                         End Sub)
         Assert.Equal("予算の摘要", Sql("select 摘要 from 摘要マスタ予算").Rows(0)(0))
         Assert.Equal("通常の摘要", Sql("select 摘要 from 摘要マスタ").Rows(0)(0))
@@ -79,7 +92,6 @@ Public Class AdminTests
                              CType(f, TLfrmDataMaint).cmbTable.SelectedItem = "手数料マスタ"
                              Table(f).Rows(0)("他行30000円未満") = 550
                              Handler(f, "Button12_Click")
-                             f.Close()
                          End Sub)
         Assert.Equal(550D, CDec(Sql("select 他行30000円未満 from 手数料マスタ where SEQ=1").Rows(0)(0)))
     End Sub
@@ -95,7 +107,6 @@ Public Class AdminTests
                              For Each r As DataRow In Table(f).Rows
                                  shown.Add(r(2).ToString)
                              Next
-                             f.Close()
                          End Sub)
         Assert.Equal({"二件目", "一件目"}, shown)
     End Sub
@@ -122,7 +133,6 @@ Public Class AdminTests
                                         Handler(c, "Button12_Click")
                                         c.txt取込年度.Text = "31"
                                         Handler(c, "Button12_Click")
-                                        c.Close()
                                     End Sub)
         Assert.Equal("年度を入力してください", msgs(0))
         Assert.Equal({"印刷代", "文房具"}, Sql("select 摘要 from 摘要マスタ order by 摘要コード").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
@@ -150,7 +160,6 @@ Public Class AdminTests
                                        Handler(f, "Button1_Click")
                                        CType(f, frmStartMonth).txt年.Text = "10"
                                        Handler(f, "Button1_Click")
-                                       f.Close()
                                    End Sub)
         Assert.Equal({"月の指定がまちがっています。（１～１２）", "更新しました。"}, msgs)
         Dim m As New frmMainMenu
@@ -164,7 +173,6 @@ Public Class AdminTests
         Menu("Button7", Sub(f)
                             CType(f, TLfrmPrnSettei).rdoShikinZentoPrintNo.Checked = True
                             Handler(f, "CmdReg_Click")
-                            f.Close()
                         End Sub)
         mdl_ShikinZento = True
         fncColumnsAdd()
@@ -184,7 +192,6 @@ Public Class AdminTests
                             conn = mdl_conn
                             s.TxtDbFolderPath.Text = ""
                             Handler(s, "CmdReg_Click")
-                            s.Close()
                         End Sub)
         Assert.Equal(Application.StartupPath, written)
         Assert.Contains(Path.Combine(Application.StartupPath, "DataSP2015", "Kaikei.mdb"), conn)
