@@ -157,6 +157,7 @@ Public Class frmTekiyoM
 
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
         Try
+            BindingContext(wTable).EndCurrentEdit()
             wdb.update()
             Call sub履歴登録("", Me.Text)
 
