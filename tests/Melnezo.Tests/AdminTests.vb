@@ -78,7 +78,10 @@ Public Class AdminTests
         Start()
         Exec("insert into 摘要マスタ values(?,?)", 1, "通常の摘要")
         Menu("Button4", Sub(f)
-                            Table(f).Rows.Add(1, "予算の摘要")
+                            ' typed into the grid's new row (frmTekiyoM numbers it on entering)
+                            Dim g = CType(f.Controls("DgvEx1"), DataGridView)
+                            g.CurrentCell = g.Rows(g.NewRowIndex).Cells(1)
+                            g.CurrentCell.Value = "予算の摘要"
                             CType(f.Controls("Button12"), Button).PerformClick()
                         End Sub)
         Assert.Equal("予算の摘要", Sql("select 摘要 from 摘要マスタ予算").Rows(0)(0))
