@@ -514,8 +514,8 @@ Partial Public Class TLfrmMasterCsvInput
             Return False
         Catch ex As System.IO.FileNotFoundException ' ファイルが無かった場合のエラーをキャッチ   
             MsgBox(TxFilePath.Text & TxFileName3.Text & vbLf & vbLf & "ファイルが見つかりませんでした。", MsgBoxStyle.Information, "確認")
-            TxFileCpyMsg1.Text = "取込処理 失敗"
-            TxFileCount1.Refresh()
+            TxFileCpyMsg3.Text = "取込処理 失敗"
+            TxFileCount3.Refresh()
             Return False
 
         End Try

@@ -127,6 +127,7 @@ Public Class AdminTests
         File.WriteAllLines(Path.Combine(dir, "Komok500.csv"), {"校長," & """山田,太郎""," & String.Join(",", Enumerable.Repeat("教頭", 67))}, sjis)
         ' a previous run's rows in the work table
         Exec("insert into CSV_Import_WKTable (SEQ,F05,F18) values (?,?,?)", 1, "2030/01/01", "古い摘要")
+        Dim missing As String = Nothing
         Dim msgs = Menu("Button10", Sub(f)
                                         Dim c = CType(f, TLfrmMasterCsvInput)
                                         c.TxFilePath.Text = dir & Path.DirectorySeparatorChar
@@ -136,11 +137,17 @@ Public Class AdminTests
                                         Handler(c, "Button12_Click")
                                         c.txt取込年度.Text = "31"
                                         Handler(c, "Button12_Click")
+                                        ' a missing file is reported on its own row
+                                        c.CheckBox7.Checked = False
+                                        c.TxFileName3.Text = "none.csv"
+                                        Handler(c, "Button12_Click")
+                                        missing = c.TxFileCpyMsg3.Text
                                     End Sub)
         Assert.Equal("年度を入力してください", msgs(0))
         Assert.Equal({"印刷代", "文房具"}, Sql("select 摘要 from 摘要マスタ order by 摘要コード").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
         Dim k = Sql("select 決裁者１,決裁者２ from 書式決裁者マスタ where 区分=1").Rows(0)
         Assert.Equal({"校長", "山田,太郎"}, {k(0), k(1)})
+        Assert.Equal("取込処理 失敗", missing)
     End Sub
 
     <Fact>
