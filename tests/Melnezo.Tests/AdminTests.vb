@@ -11,22 +11,13 @@ Public Class AdminTests
         m.subInit(New Date(2025, 6, 1))
     End Sub
 
-    ''' <summary>
-    ''' Clicks a menu button; work is handed the screen it opens (shown modally), from the screen's own
-    ''' message loop so that the message boxes it raises are answered. The screen is closed after.
-    ''' </summary>
+    ''' <summary>Clicks a menu button; work is handed the screen it opens, which is closed after.</summary>
     Private Shared Function Menu(button As String, work As Action(Of Form)) As List(Of String)
-        Dim err As Exception = Nothing
-        Using d As New Dialogs(Sub(f) f.BeginInvoke(New Action(Sub()
-                                                                   Try
-                                                                       work(f)
-                                                                   Catch ex As Exception
-                                                                       err = ex
-                                                                   End Try
-                                                                   f.Close()
-                                                               End Sub)))
+        Using d As New Dialogs(Sub(f)
+                                   work(f)
+                                   f.Close()
+                               End Sub)
             Handler(New TLfrmMenu, button & "_Click")
-            If err IsNot Nothing Then Throw New Exception("in the screen", err)
             Return d.Messages
         End Using
     End Function
