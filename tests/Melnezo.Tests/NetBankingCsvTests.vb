@@ -11,8 +11,6 @@ Public Class NetBankingCsvTests
     Private Shared ReadOnly SJis As Encoding = Encoding.GetEncoding("shift_jis")
     Private ReadOnly m_Folder As String = Path.Combine(Path.GetTempPath(), "netcsv-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly m_Menu As New frmMainMenu
-    Private m_Error As Exception
-    Private ReadOnly m_Forms As New List(Of Form)
 
     Public Sub New()
         FreshDatabase()
@@ -23,24 +21,8 @@ Public Class NetBankingCsvTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        ' Disposed here: a form left to the finalizer brings the process down under Mono.
-        For Each f In m_Forms
-            f.Dispose()
-        Next
         m_Menu.Close()
         Directory.Delete(m_Folder, True)
-    End Sub
-
-    ''' <summary>Runs a modal form's steps inside its own loop, where the dialogs they open are answered; an error closes it.</summary>
-    Private Sub Later(f As Form, steps As Action)
-        f.BeginInvoke(Sub()
-                          Try
-                              steps()
-                          Catch ex As Exception
-                              m_Error = ex
-                              f.Close()
-                          End Try
-                      End Sub)
     End Sub
 
     ''' <summary>Answers Mono's FolderBrowserDialog form with the test's folder; False for any other form.</summary>
@@ -55,7 +37,6 @@ Public Class NetBankingCsvTests
     ''' <summary>Hands each modal form a screen opens to onForm, the folder dialog answered with the test's folder.</summary>
     Private Function Answer(onForm As Action(Of Form)) As Dialogs
         Return New Dialogs(Sub(f)
-                               m_Forms.Add(f)
                                If Not PickFolder(f) Then onForm(f)
                            End Sub)
     End Function
@@ -74,7 +55,7 @@ Public Class NetBankingCsvTests
         Next
     End Sub
 
-    ''' <summary>Lists the year's expenses in 検索・修正 and presses F8, with the dialogs worked by onForm.</summary>
+    ''' <summary>Lists the year's expenses in 検索・修正 and presses F8 (ネットバンキング).</summary>
     Private Sub NetBankingFromSearch()
         Using search As New frmShusi修正検索
             search.Show()
@@ -83,23 +64,23 @@ Public Class NetBankingCsvTests
             Handler(search, "Button12_Click")
             Handler(search, "Button8_Click")
         End Using
-        If m_Error IsNot Nothing Then Throw m_Error
     End Sub
 
     <Fact>
     Public Sub NetBankingWritesTheTransferFileForTwoPayeesAndRecords振込データ()
         AddTransferData()
-        Using boxes = Answer(Sub(f)
-                                     Select Case True
-                                         Case TypeOf f Is frmNetBankingSetting, TypeOf f Is frmNetBankingPrnSetting
-                                             Later(f, Sub() Handler(f, "CmdKettei_Click"))
-                                         Case TypeOf f Is frmNetBankingCreateData
-                                             DirectCast(f, frmNetBankingCreateData).DateTimePicker1.Value = New Date(2024, 6, 14)
-                                             Later(f, Sub() Handler(f, "Button12_Click"))
-                                         Case Else
-                                             f.Close()
-                                     End Select
-                                 End Sub)
+        Using boxes = Answer(
+            Sub(f)
+                Select Case True
+                    Case TypeOf f Is frmNetBankingSetting, TypeOf f Is frmNetBankingPrnSetting
+                        Handler(f, "CmdKettei_Click")
+                    Case TypeOf f Is frmNetBankingCreateData
+                        DirectCast(f, frmNetBankingCreateData).DateTimePicker1.Value = New Date(2024, 6, 14)
+                        Handler(f, "Button12_Click")
+                    Case Else
+                        f.Close()
+                End Select
+            End Sub)
             NetBankingFromSearch()
             Assert.StartsWith("振込データを出力しました。" & vbCrLf & "2024年6月14日代表口座.txt", boxes.Messages.Last())
         End Using
@@ -127,31 +108,28 @@ Public Class NetBankingCsvTests
         AddTransferData()
         Exec("update 支払先マスタ set kouzaNo=NULL where 支払先コード=2")
         Dim transfers As DataTable = Nothing
-        Using boxes = Answer(Sub(f)
-                                     If TypeOf f Is frmNetBankingSetting Then
-                                         Later(f, Sub()
-                                                      Handler(f, "CmdKettei_Click")
-                                                      Exec("update 支払先マスタ set kouzaNo='1111111' where 支払先コード=2")
-                                                      Handler(f, "CmdKettei_Click")
-                                                  End Sub)
-                                     ElseIf TypeOf f Is frmNetBankingCreateData Then
-                                         Dim c = DirectCast(f, frmNetBankingCreateData)
-                                         transfers = c.wTable
-                                         Later(f, Sub()
-                                                      For Each typed In {"220", "9000"}
-                                                          ' Typed into the fee cell of 山田商店 8,000, then the cell is left.
-                                                          c.DgvEx1.CurrentCell = c.DgvEx1(4, 0)
-                                                          c.DgvEx1.BeginEdit(True)
-                                                          c.DgvEx1.EditingControl.Text = typed
-                                                          c.DgvEx1.EndEdit()
-                                                      Next
-                                                      c.DgvEx1.CancelEdit()
-                                                      f.Close()
-                                                  End Sub)
-                                     Else
-                                         f.Close()
-                                     End If
-                                 End Sub)
+        Using boxes = Answer(
+            Sub(f)
+                If TypeOf f Is frmNetBankingSetting Then
+                    Handler(f, "CmdKettei_Click")
+                    Exec("update 支払先マスタ set kouzaNo='1111111' where 支払先コード=2")
+                    Handler(f, "CmdKettei_Click")
+                ElseIf TypeOf f Is frmNetBankingCreateData Then
+                    Dim c = DirectCast(f, frmNetBankingCreateData)
+                    transfers = c.wTable
+                    For Each typed In {"220", "9000"}
+                        ' Typed into the fee cell of 山田商店 8,000, then the cell is left.
+                        c.DgvEx1.CurrentCell = c.DgvEx1(4, 0)
+                        c.DgvEx1.BeginEdit(True)
+                        c.DgvEx1.EditingControl.Text = typed
+                        c.DgvEx1.EndEdit()
+                    Next
+                    c.DgvEx1.CancelEdit()
+                    f.Close()
+                Else
+                    f.Close()
+                End If
+            End Sub)
             NetBankingFromSearch()
             Assert.Equal({"鈴木文具" & Environment.NewLine & "の口座情報に不足情報があります。" & Environment.NewLine & "不足情報を登録後に行って下さい。",
                           "支出額より大きい手数料は入力できません。"}, boxes.Messages)
@@ -171,23 +149,21 @@ Public Class NetBankingCsvTests
         Next
         Exec("insert into 同一通帳管理 (項１, 項, 同一通帳管理, 年度) values ('2', '特別会計', 'する', 2024)")
         Dim accounts As String() = Nothing, printed As New List(Of String)
-        Using boxes = Answer(Sub(f)
-                                       If TypeOf f IsNot frmPrnNetBanking Then f.Close() : Return
-                                       Dim p = DirectCast(f, frmPrnNetBanking)
-                                       accounts = p.CmbKouza.Items.Cast(Of String).ToArray()
-                                       Later(f, Sub()
-                                                    p.rdofurikomisakijyun.Checked = True
-                                                    For Each day In {New Date(2024, 6, 14), New Date(2024, 6, 16)}
-                                                        p.DateTimePicker1.Value = day
-                                                        Handler(f, "CmdKettei_Click")
-                                                        Dim t As DataTable = f.GetType().GetField("wTable", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
-                                                        printed.Add(String.Join(",", t.Rows.Cast(Of DataRow).Select(Function(r) r("shiharaisaki"))))
-                                                    Next
-                                                    f.Close()
-                                                End Sub)
-                                   End Sub)
+        Using boxes = Answer(
+            Sub(f)
+                If TypeOf f IsNot frmPrnNetBanking Then f.Close() : Return
+                Dim p = DirectCast(f, frmPrnNetBanking)
+                accounts = p.CmbKouza.Items.Cast(Of String).ToArray()
+                p.rdofurikomisakijyun.Checked = True
+                For Each day In {New Date(2024, 6, 14), New Date(2024, 6, 16)}
+                    p.DateTimePicker1.Value = day
+                    Handler(f, "CmdKettei_Click")
+                    Dim t As DataTable = f.GetType().GetField("wTable", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+                    printed.Add(String.Join(",", t.Rows.Cast(Of DataRow).Select(Function(r) r("shiharaisaki"))))
+                Next
+                f.Close()
+            End Sub)
             Handler(m_Menu, "Button9_Click")
-            If m_Error IsNot Nothing Then Throw m_Error
             Assert.Equal({"振込データがありません。"}, boxes.Messages)
         End Using
         Assert.Equal({"代表口座", "特別会計"}, accounts)
@@ -219,21 +195,20 @@ Public Class NetBankingCsvTests
     Public Sub CsvOutWritesTheMasterAndLedgerThatCsvInReadsBack()
         AddLedger()
         Dim master = Sql("select * from 会計科目マスタ order by 会計名コード").Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray)).ToArray()
-        Using boxes = Answer(Sub(f)
-                                       If TypeOf f Is frmCsvOutIn Then
-                                           Later(f, Sub() Handler(f, "Cmd_csv_out_Click"))
-                                       ElseIf TypeOf f Is frmCsvOut Then
-                                           Dim o = DirectCast(f, frmCsvOut)
-                                           Later(f, Sub()
-                                                        Handler(f, "Button1_Click")
-                                                        o.rdo02.Checked = True
-                                                        Handler(f, "Button1_Click")
-                                                        f.Close()
-                                                    End Sub)
-                                       Else
-                                           f.Close()
-                                       End If
-                                   End Sub)
+        Using boxes = Answer(
+            Sub(f)
+                If TypeOf f Is frmCsvOutIn Then
+                    Handler(f, "Cmd_csv_out_Click")
+                ElseIf TypeOf f Is frmCsvOut Then
+                    Dim o = DirectCast(f, frmCsvOut)
+                    Handler(f, "Button1_Click")
+                    o.rdo02.Checked = True
+                    Handler(f, "Button1_Click")
+                    f.Close()
+                Else
+                    f.Close()
+                End If
+            End Sub)
             Handler(m_Menu, "Button10_Click")
             Assert.Equal({"出力しました。(会計科目マスタ.csv)。エクセルで開けます。", "出力しました。(会計管理.csv)。エクセルで開けます。"}, boxes.Messages)
         End Using
@@ -243,30 +218,28 @@ Public Class NetBankingCsvTests
         Assert.Equal(4, File.ReadAllLines(Path.Combine(m_Folder, "会計科目マスタ.csv"), SJis).Length)
 
         Dim expected = Ledger().Select(Function(l) l.Replace("文具,コピー用紙", "文具.コピー用紙")).ToArray()
-        Using boxes = Answer(Sub(f)
-                                       If TypeOf f Is frmCsvOutIn Then
-                                           Later(f, Sub() Handler(f, "Cmd_CSV_Input_Click"))
-                                       ElseIf TypeOf f Is frmCsvIn Then
-                                           Dim i = DirectCast(f, frmCsvIn)
-                                           Later(f, Sub()
-                                                        i.TxFilePath.Text = m_Folder
-                                                        Handler(f, "Button1_Click")
-                                                        ' Refused while the year holds the accounts; 削除 takes both out with their rows.
-                                                        Handler(f, "Button4_Click")
-                                                        For Each account In {"一般会計", "特別会計"}
-                                                            i.DgvEx1.CurrentCell = i.DgvEx1(0, 0)
-                                                            Handler(f, "Button3_Click")
-                                                        Next
-                                                        Assert.Empty(Ledger())
-                                                        Handler(f, "Button4_Click")
-                                                        f.Close()
-                                                    End Sub)
-                                       Else
-                                           f.Close()
-                                       End If
-                                   End Sub)
+        Using boxes = Answer(
+            Sub(f)
+                If TypeOf f Is frmCsvOutIn Then
+                    Handler(f, "Cmd_CSV_Input_Click")
+                ElseIf TypeOf f Is frmCsvIn Then
+                    Dim i = DirectCast(f, frmCsvIn)
+                    i.TxFilePath.Text = m_Folder
+                    Handler(f, "Button1_Click")
+                    ' Refused while the year holds the accounts; 削除 takes both out with their rows.
+                    Handler(f, "Button4_Click")
+                    For Each account In {"一般会計", "特別会計"}
+                        i.DgvEx1.CurrentCell = i.DgvEx1(0, 0)
+                        Handler(f, "Button3_Click")
+                    Next
+                    Assert.Empty(Ledger())
+                    Handler(f, "Button4_Click")
+                    f.Close()
+                Else
+                    f.Close()
+                End If
+            End Sub)
             Handler(m_Menu, "Button10_Click")
-            If m_Error IsNot Nothing Then Throw m_Error
             Assert.Equal("対象データに既に会計マスタに存在するコードのデータが含まれています。" & vbLf & "取込できません。", boxes.Messages(0))
             Assert.StartsWith("取込処理が終了しました。", boxes.Messages.Last())
         End Using
@@ -279,17 +252,15 @@ Public Class NetBankingCsvTests
         AddLedger()
         ' Runs 収支データ出力 from the administration menu once: folder picked, inputs set, 実行, 終了.
         Dim run = Function(setup As Action(Of frmCSVIO)) As List(Of String)
-                      Using admin As New TLfrmMenu, boxes = Answer(Sub(f)
-                                                                      If TypeOf f IsNot frmCSVIO Then f.Close() : Return
-                                                                      Later(f, Sub()
-                                                                                   Handler(f, "btnSel_Click")
-                                                                                   setup(DirectCast(f, frmCSVIO))
-                                                                                   Handler(f, "Button1_Click")
-                                                                                   Handler(f, "Button2_Click")
-                                                                               End Sub)
-                                                                  End Sub)
+                      Using admin As New TLfrmMenu, boxes = Answer(
+                          Sub(f)
+                              If TypeOf f IsNot frmCSVIO Then f.Close() : Return
+                              Handler(f, "btnSel_Click")
+                              setup(DirectCast(f, frmCSVIO))
+                              Handler(f, "Button1_Click")
+                              Handler(f, "Button2_Click")
+                          End Sub)
                           Handler(admin, "Button14_Click")
-                          If m_Error IsNot Nothing Then Throw m_Error
                           Return boxes.Messages
                       End Using
                   End Function
