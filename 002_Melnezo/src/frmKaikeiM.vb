@@ -30,6 +30,9 @@ Public Class frmKaikeiM
                            ByVal e As System.EventArgs) _
                            Handles MyBase.Load
         Try
+            ' Mono re-binds the grid, moving the current cell to the top row, when the form's
+            ' BindingContext is first made; the first 収支 combo box would make it.
+            Me.BindingContext = New BindingContext
             mdl_connection = New OleDbConnection
             mdl_connection.ConnectionString = mdl_conn
             sub会計名表示()

@@ -85,21 +85,26 @@ Public Module TestSupport
     ''' <summary>Runs one of the database's statements (test data, checks).</summary>
     Public Function Sql(text As String) As DataTable
         Dim db As New clsDB(text)
-        db.pConn = New OleDb.OleDbConnection(mdl_conn)
+        db.pConn = Stand("OleDbConnection", mdl_conn)
         db.read()
         Return db.pTable
     End Function
 
     ''' <summary>Runs a statement that changes the database (test data).</summary>
     Public Sub Exec(text As String, ParamArray values() As Object)
-        Using cn As New OleDb.OleDbConnection(mdl_conn), cmd As New OleDb.OleDbCommand(text, cn)
-            For Each v In values
-                cmd.Parameters.AddWithValue("?", v)
-            Next
-            cn.Open()
-            cmd.ExecuteNonQuery()
-        End Using
+        Dim cn = Stand("OleDbConnection", mdl_conn), cmd = Stand("OleDbCommand", text, cn)
+        For Each v In values
+            cmd.Parameters.AddWithValue("?", v)
+        Next
+        cn.Open()
+        cmd.ExecuteNonQuery()
+        cn.Dispose()
     End Sub
+
+    ' The program's OleDb stand-in types share their names with System.Data's.
+    Private Function Stand(name As String, ParamArray args() As Object) As Object
+        Return Activator.CreateInstance(GetType(clsDB).Assembly.GetType("System.Data.OleDb." & name), args)
+    End Function
 
     ''' <summary>Calls a form's private event handler as the control would.</summary>
     Public Sub Handler(form As Object, name As String, Optional e As EventArgs = Nothing)
