@@ -78,9 +78,9 @@ Public Class ClsCSV
 
         End If
 
-        ' Encoding.Default is the machine's ANSI code page, while FileReadEx always decodes with
-        ' code page 932.
-        Dim sw As New System.IO.StreamWriter(csvPath, False, System.Text.Encoding.Default)
+        ' Code page 932, the ANSI code page of the Japanese Windows this was written for (Mono's
+        ' Encoding.Default is UTF-8 or ASCII); FileReadEx and csv_read decode with it.
+        Dim sw As New System.IO.StreamWriter(csvPath, False, System.Text.Encoding.GetEncoding(932))
         Dim MaxLine As Integer = dataList.Count - 1
 
         Try

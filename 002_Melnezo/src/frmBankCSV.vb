@@ -69,6 +69,8 @@ Public Class frmBankCSV
             Dim csv As New ClsCSV
 
             Dim filePath As String = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "銀行登録.csv")
+            ' A Linux home may have no Desktop folder.
+            System.IO.Directory.CreateDirectory(System.IO.Path.GetDirectoryName(filePath))
             If csv.PutDataList(filePath, dataArray, False) Then
                 MessageBox.Show("銀行登録CSVをデスクトップに「銀行登録.csv」という名前で出力しました。", "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else

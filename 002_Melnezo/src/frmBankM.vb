@@ -236,9 +236,9 @@ Public Class frmBankM
         Dim intNum As Integer
 
         'セル内容が変更されていない場合、処理を中断する
-        ' Mono never sets IsCurrentCellDirty and keeps a typed-in new row as the new row until the
-        ' cell is left, so an unchanged value is what marks a cell the user did not change.
+        ' Mono never sets IsCurrentCellDirty: an unchanged value marks a cell the user did not change.
         If e.RowIndex < 0 OrElse
+            e.RowIndex = dtGv.NewRowIndex OrElse
             e.FormattedValue.ToString = dtGv(e.ColumnIndex, e.RowIndex).FormattedValue.ToString Then '重要
             Exit Sub
         End If

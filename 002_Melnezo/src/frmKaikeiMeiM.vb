@@ -308,10 +308,10 @@ Public Class frmKaikeiMeiM
     Private Sub DgvEx1_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DgvEx1.CellValidating
         Dim current As DataGridView = CType(sender, DataGridView)
         With e
-            ' Skips headers and cells the user did not change, so the empty checks below only fire
-            ' on an edit. Mono never sets IsCurrentCellDirty and keeps a typed-in new row as the new
-            ' row until the cell is left, so an unchanged value is what marks an unchanged cell.
-            If .RowIndex < 0 OrElse .FormattedValue.ToString = current(.ColumnIndex, .RowIndex).FormattedValue.ToString Then
+            ' Skips headers, the new-row placeholder and cells the user did not change, so the
+            ' empty checks below only fire on an edit. Mono never sets IsCurrentCellDirty: an
+            ' unchanged value marks a cell the user did not change.
+            If .RowIndex < 0 OrElse .RowIndex = current.NewRowIndex OrElse .FormattedValue.ToString = current(.ColumnIndex, .RowIndex).FormattedValue.ToString Then
                 Exit Sub
             End If
             ' Only the code and the name are required; other columns may be left empty.
