@@ -217,7 +217,7 @@ Public Class csv_read
         dataGridView2.DefaultCellStyle.Font = fontName
         dataGridView3.DefaultCellStyle.Font = fontName
 
-        fontName.Dispose()
+        ' Not disposed: Mono draws the grids with this font itself, and a disposed one fails to draw.
 
         'VB.NET グリッドビュートップ行
         'https://www.dbonline.jp/vb/vbnet/index7.html

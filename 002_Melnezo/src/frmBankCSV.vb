@@ -197,7 +197,7 @@ Public Class frmBankCSV
                         If strWork <> "" AndAlso readRow(readCol.ColumnName).ToString.Length > 15 Then
                             ErrList.Add(readDt.Rows.IndexOf(readRow) + 1 & "行目の金融機関名ｶﾅが長すぎます。15文字まで入力可能です。")
                             Result = False
-                        ElseIf Not fncIsHalfKatakana(readRow(readCol.ColumnName).ToString) Then
+                        ElseIf strWork <> "" AndAlso Not fncIsHalfKatakana(readRow(readCol.ColumnName).ToString) Then
                             ErrList.Add(readDt.Rows.IndexOf(readRow) + 1 & "行目の金融機関名ｶﾅにｶﾅ以外の文字が含まれています。")
                             Result = False
                         Else
@@ -229,7 +229,7 @@ Public Class frmBankCSV
                         If strWork <> "" AndAlso readRow(readCol.ColumnName).ToString.Length > 15 Then
                             ErrList.Add(readDt.Rows.IndexOf(readRow) + 1 & "行目の支店ｶﾅが長すぎます。15文字まで入力可能です。")
                             Result = False
-                        ElseIf Not fncIsHalfKatakana(readRow(readCol.ColumnName).ToString) Then
+                        ElseIf strWork <> "" AndAlso Not fncIsHalfKatakana(readRow(readCol.ColumnName).ToString) Then
                             ErrList.Add(readDt.Rows.IndexOf(readRow) + 1 & "行目の支店名ｶﾅにｶﾅ以外の文字が含まれています。")
                             Result = False
                         Else
