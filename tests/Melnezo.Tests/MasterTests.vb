@@ -78,6 +78,102 @@ Public Class MasterTests
                      Rows("select 項１,項,同一通帳管理,bankCD,kouzaNo from 同一通帳管理 where 年度=2025"))
     End Sub
 
+    ''' <summary>A button of a form, found by name.</summary>
+    ''' <summary>
+    ''' M11: 項/目/節 rows typed in the grid are saved with F12, which renames them in 会計管理 and writes
+    ''' 同一通帳管理 from frmKaikeiM2; a ticked row is removed with F9 and gone after the next F12.
+    ''' </summary>
+    <Fact>
+    Public Sub KaikeiM_SavesTheAccountsAndTheirBankBooks()
+        Start()
+        Exec("insert into 会計管理 (SEQ,会計名コード,西暦年度,項,目,節) values(1,'1101',2024,'旧','旧','旧')")
+        Dim onForm = Sub(x As Form)
+                         Dim k = CType(x, frmKaikeiM2)
+                         Type(k.DgvEx1, 0, "g同一", "同一通帳１")
+                         k.Close()
+                     End Sub
+        Dim f = Open(Of frmKaikeiM)()
+        Dim g = f.DgvEx1
+        Using d As New Dialogs(onForm)
+            Type(g, 0, "gコード", "1101") : Type(g, 0, "g項", "一般会計") : Type(g, 0, "g目", "教育費") : Type(g, 0, "g節", "消耗品") : Type(g, 0, "g収支", "支出")
+            Type(g, 1, "gコード", "1102") : Type(g, 1, "g項", "一般会計") : Type(g, 1, "g目", "教育費") : Type(g, 1, "g節", "備品") : Type(g, 1, "g収支", "支出")
+            Type(g, 2, "gコード", "2101") : Type(g, 2, "g項", "PTA会計") : Type(g, 2, "g目", "会費") : Type(g, 2, "g節", "会費")
+            Type(g, 1, "gコード", "11a")
+            Type(g, 1, "gコード", "1101")
+            Type(g, 1, "gコード", "1102")
+            Press(f, Keys.F12)
+            Assert.Equal({"６ケタ以内の数字を指定してください(0)", "登録済のコードです。別のコードを入力してください。"}, d.Messages)
+        End Using
+        Assert.Equal({"1101|一般会計|教育費|消耗品|支出|1", "1102|一般会計|教育費|備品|支出|1", "2101|PTA会計|会費|会費|収入|2"},
+                     Rows("select 会計名コード,項,目,節,収支,項１ from 会計科目マスタ where 年度=2024 order by 会計名コード"))
+        Assert.Equal({"1|一般会計|同一通帳１", "2|PTA会計|しない"}, Rows("select 項１,項,同一通帳管理 from 同一通帳管理 where 年度=2024 order by 項１"))
+        Assert.Equal({"一般会計|教育費|消耗品"}, Rows("select 項,目,節 from 会計管理"))
+
+        f = Open(Of frmKaikeiM)()
+        Using d As New Dialogs(Sub(x) x.Close())
+            f.DgvEx1(6, 1).Value = True
+            Press(f, Keys.F9)
+            Press(f, Keys.F12)
+        End Using
+        Assert.Equal({"1101", "2101"}, Rows("select 会計名コード from 会計科目マスタ order by 会計名コード"))
+        Assert.Equal({"1|同一通帳１", "2|しない"}, Rows("select 項１,同一通帳管理 from 同一通帳管理 order by 項１"))
+    End Sub
+
+    ''' <summary>
+    ''' M11 会計名登録 (also A1 of the admin menu): the bank and branch of an account are picked in
+    ''' frmSelectBank, a code in use or a non-numeric number is refused, and F12 saves the accounts and
+    ''' renames the 項 in 会計科目マスタ.
+    ''' </summary>
+    <Fact>
+    Public Sub KaikeiMeiM_GivesEachAccountItsBankAccount()
+        Start()
+        SeedBanks()
+        Exec("insert into 同一通帳管理 (項１,項,同一通帳管理,年度) values('1','一般会計','しない',2024)")
+        Exec("insert into 同一通帳管理 (項１,項,同一通帳管理,年度) values('2','PTA会計','しない',2024)")
+        Exec("insert into 会計科目マスタ values(4,'1101','','一般会計','教育費','消耗品','支出','','','1',2024)")
+        Dim f = Open(Of frmKaikeiMeiM)()
+        Dim g = f.DgvEx1
+        Using d As New Dialogs(Sub(x) Pick(x, If(CType(x, frmSelectBank).Kubun = 1, 0, 1)))
+            g.CurrentCell = g("g項", 0)
+            Press(f, Keys.F7)
+            Press(f, Keys.F8)
+            Type(g, 0, "g項", "一般会計Ａ")
+            Type(g, 1, "gコード", "1")
+            Type(g, 1, "gコード", "2")
+            Type(g, 1, "kouzaNo", "12a")
+            Type(g, 1, "kouzaNo", "")
+            Press(f, Keys.F12)
+            Assert.Equal({"登録済のコードです。別のコードを入力してください。", "番号は数字のみ入力可能です。"}, d.Messages)
+        End Using
+        Assert.Equal({"1|一般会計Ａ|0005|三菱銀行|ﾐﾂﾋﾞｼ|012|駅前|ｴｷﾏｴ", "2|PTA会計||||||"},
+                     Rows("select 項１,項,bankCD,bankName,bankKana,shitenCD,shitenName,shitenKana from 同一通帳管理 order by 項１"))
+        Assert.Equal({"一般会計Ａ"}, Rows("select 項 from 会計科目マスタ"))
+    End Sub
+
+    Private Shared Function Btn(f As Form, name As String) As Button
+        Return CType(f.Controls.Find(name, True)(0), Button)
+    End Function
+
+    ''' <summary>Works a modal form after its modal loop runs, so the message boxes it opens are answered too.</summary>
+    Private Shared Sub Later(f As Form, work As Action)
+        f.BeginInvoke(work)
+    End Sub
+
+    ''' <summary>Picks a row in frmSelectBank and presses 選択.</summary>
+    Private Shared Sub Pick(f As Form, row As Integer)
+        Later(f, Sub()
+                     Dim g = CType(f, frmSelectBank).DgvEx1
+                     g.CurrentCell = g(0, row)
+                     Btn(f, "CmdSelect").PerformClick()
+                 End Sub)
+    End Sub
+
+    Private Shared Sub SeedBanks()
+        Exec("insert into 銀行マスタ values(1,'0005','三菱銀行','ﾐﾂﾋﾞｼ','001','本店','ﾎﾝﾃﾝ')")
+        Exec("insert into 銀行マスタ values(2,'0005','三菱銀行','ﾐﾂﾋﾞｼ','012','駅前','ｴｷﾏｴ')")
+        Exec("insert into 銀行マスタ values(3,'9900','ゆうちょ銀行','ﾕｳﾁﾖ','018','〇一八','')")
+    End Sub
+
     Private Shared Function Rows(text As String) As String()
         Return Sql(text).Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) v.ToString()))).ToArray()
     End Function
