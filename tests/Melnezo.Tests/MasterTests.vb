@@ -150,6 +150,85 @@ Public Class MasterTests
         Assert.Equal({"一般会計Ａ"}, Rows("select 項 from 会計科目マスタ"))
     End Sub
 
+    ''' <summary>
+    ''' M13: 銀行マスタ rows are saved with F12 (a non-numeric code refused); the CSV written by CSV管理 reads
+    ''' back through csv_read, and an edited copy merges into the grid (one updated, one new) and is saved.
+    ''' </summary>
+    <Fact>
+    Public Sub BankM_SavesBanksAndReadsItsOwnCsvBack()
+        Start()
+        Dim f = Open(Of frmBankM)()
+        Dim t = CType(CType(f.DgvEx1.DataSource, BindingSource).DataSource, DataTable)
+        ' Rows are added to the grid's table: Mono's grid loses what is typed into a bound new row.
+        t.Rows.Add(Nothing, "0005", "三菱銀行", "ﾐﾂﾋﾞｼ", "001", "本店", "ﾎﾝﾃﾝ")
+        t.Rows.Add(Nothing, "0005", "三菱銀行", "ﾐﾂﾋﾞｼ", "012", "駅前", "ｴｷﾏｴ")
+        t.Rows.Add(Nothing, "9900", "ゆうちょ銀行", "ﾕｳﾁﾖ", "018", "〇一八", "")
+        Using d As New Dialogs()
+            Type(f.DgvEx1, 0, "bankCD", "12a")
+            Type(f.DgvEx1, 0, "bankCD", "0005")
+            Type(f.DgvEx1, 1, "shitenKana", "えきまえ")
+            Type(f.DgvEx1, 1, "shitenKana", "ｴｷﾏｴ")
+            Press(f, Keys.F12)
+            Assert.Equal({"番号は数字のみ入力可能です。", "半角ｶﾀｶﾅのみ入力可能です。"}, d.Messages)
+        End Using
+        Assert.Equal({"1|0005|本店", "2|0005|駅前", "3|9900|〇一八"}, Rows("select SEQ,bankCD,shitenName from 銀行マスタ order by SEQ"))
+
+        Dim csv = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "銀行登録.csv")
+        Dim sjis = Text.Encoding.GetEncoding(932)
+        f = Open(Of frmBankM)()
+        Using d As New Dialogs(
+            Sub(x)
+                If TypeOf x Is frmBankCSV Then
+                    Later(x, Sub()
+                                 Btn(x, "Cmd_csv_out").PerformClick()
+                                 Btn(x, "Cmd_CSV_Input").PerformClick()
+                             End Sub)
+                ElseIf TypeOf x Is csv_read Then
+                    Later(x, Sub()
+                                 Btn(x, "button1").PerformClick()
+                                 Btn(x, "btAddAll").PerformClick()
+                                 Btn(x, "bt_reg").PerformClick()
+                             End Sub)
+                ElseIf TypeOf x Is csv_dataview Then
+                    Later(x, Sub() Btn(x, "Cmd_Reg").PerformClick())
+                Else
+                    ' The file dialog: the CSV just written, edited as a user would in a spreadsheet.
+                    Later(x, Sub()
+                                 File.WriteAllText(csv, File.ReadAllText(csv, sjis).Replace("駅前", "駅前通") & vbCrLf & "138,ゆうちょ銀行,ﾕｳﾁﾖ,19,〇一九,ｾﾞﾛｲﾁｷﾕｳ", sjis)
+                                 x.Controls.OfType(Of ComboBox)().First(Function(c) c.Text = "*.csv").Text = csv
+                                 x.Controls.OfType(Of Button)().First(Function(c) c.Text = "Open").PerformClick()
+                             End Sub)
+                End If
+            End Sub)
+            Press(f, Keys.F5)
+            Press(f, Keys.F12)
+            Assert.Contains("新規：1件" & vbCrLf & "更新：3件", d.Messages(d.Messages.Count - 1))
+        End Using
+        Assert.Equal({"1|0005|三菱銀行|ﾐﾂﾋﾞｼ|001|本店|ﾎﾝﾃﾝ", "2|0005|三菱銀行|ﾐﾂﾋﾞｼ|012|駅前通|ｴｷﾏｴ", "3|9900|ゆうちょ銀行|ﾕｳﾁﾖ|018|〇一八|",
+                      "4|0138|ゆうちょ銀行|ﾕｳﾁﾖ|019|〇一九|ｾﾞﾛｲﾁｷﾕｳ"}, Rows("select * from 銀行マスタ order by SEQ"))
+    End Sub
+
+    ''' <summary>The import's checks: each bad field is listed by row, codes are zero-padded, and blank kana passes as in the grid.</summary>
+    <Fact>
+    Public Sub BankCsv_ChecksAndPadsTheImportedRows()
+        Start()
+        Dim bank = Sql("select * from 銀行マスタ")
+        Dim f As New frmBankCSV With {.wTable = bank}
+        f.Show()
+        Dim read = bank.Clone()
+        read.Columns.Remove("SEQ")
+        read.Rows.Add("5", "三菱銀行", "ﾐﾂﾋﾞｼ", "1", "本店", "")
+        read.Rows.Add("12a", "ｘ", "みつびし", "12345", "ｙ", "ABC")
+        read.Rows.Add("", "", "", "", "", "")
+        Dim ret = f.GetType().GetMethod("CsvInportChk", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {read})
+        Assert.False(ret.result)
+        Assert.Equal({"2行目の金融機関番号が数値ではありません", "2行目の金融機関名ｶﾅにｶﾅ以外の文字が含まれています。",
+                      "2行目の支店番号の桁が正しくありません", "3行目の金融機関番号が入っていません", "3行目の支店番号が入っていません"}, ret.ErrList)
+        Dim first = f.Get_Table().Rows(0)
+        Assert.Equal({"0005", "001", ""}, {first("bankCD"), first("shitenCD"), first("shitenKana")})
+        f.Close()
+    End Sub
+
     Private Shared Function Btn(f As Form, name As String) As Button
         Return CType(f.Controls.Find(name, True)(0), Button)
     End Function
