@@ -140,8 +140,10 @@ Public Class frmKihonM
        False,
        DataSourceUpdateMode.OnPropertyChanged
    )
+        ' SelectedValue (the Name, as ValueMember): Mono raises no TextChanged when a drop-down list's
+        ' selection changes, so a Text binding never wrote the choice back.
         CmbSyumoku.DataBindings.Add(
-       "Text",
+       "SelectedValue",
        _bindingsorce,
        "kouzaType",
        False,

@@ -229,6 +229,52 @@ Public Class MasterTests
         f.Close()
     End Sub
 
+    ''' <summary>
+    ''' M14: the school's own account: bank and branch from frmSelectBank (F7, F8), codes padded when left,
+    ''' a non-numeric bank code refused, and F12 writes 基本情報 row 1.
+    ''' </summary>
+    <Fact>
+    Public Sub KihonM_SavesTheSchoolsAccount()
+        Start()
+        SeedBanks()
+        Dim f = Open(Of frmKihonM)()
+        Dim leave = Sub(box As Control, text As String, [next] As Control)
+                        box.Focus() : box.Text = text : [next].Focus() : Application.DoEvents()
+                    End Sub
+        Using d As New Dialogs(Sub(x) Pick(x, If(CType(x, frmSelectBank).Kubun = 1, 1, 0)))
+            Press(f, Keys.F7)
+            Press(f, Keys.F8)
+            leave(f.txtitakuCD, "77", f.txtkouzaNo)
+            leave(f.txtkouzaNo, "45", f.txtirainin)
+            leave(f.txtirainin, "ｶﾞｯｺｳ", f.txtbankCD)
+            f.CmbSyumoku.SelectedIndex = 1
+            leave(f.txtbankCD, "99a", f.txtshitenCD)
+            leave(f.txtbankCD, "9900", f.txtshitenCD)
+            leave(f.txtshitenCD, "18", f.txtitakuCD)
+            Press(f, Keys.F12)
+            Assert.Equal({"数値のみ入力可能です。"}, d.Messages)
+        End Using
+        Assert.Equal({"1|0000000077|9900|ゆうちょ銀行|ﾕｳﾁﾖ|018|〇一八||普通|0000045|ｶﾞｯｺｳ"},
+                     Rows("select SEQ,itakuCD,bankCD,bankName,bankKana,shitenCD,shitenName,shitenKana,kouzaType,kouzaNo,irainin from 基本情報"))
+    End Sub
+
+    ''' <summary>M12: 摘要 rows are numbered by position when shown and saved with F12.</summary>
+    <Fact>
+    Public Sub TekiyoM_SavesTheRemarks()
+        Start()
+        Exec("insert into 摘要マスタ values(5,'消耗品購入')")
+        Dim f = Open(Of frmTekiyoM)()
+        Dim t = CType(f.DgvEx1.DataSource, DataTable)
+        ' Rows are added to the grid's table: Mono's grid loses what is typed into a bound new row.
+        t.Rows.Add(2, "会費徴収")
+        t.Rows.Add(3, "教材費")
+        Using d As New Dialogs()
+            Press(f, Keys.F12)
+        End Using
+        Assert.Equal({"1|消耗品購入", "2|会費徴収", "3|教材費"}, Rows("select * from 摘要マスタ order by 摘要コード"))
+        Assert.Equal({"摘要"}, Rows("select 処理名 from 処理履歴"))
+    End Sub
+
     Private Shared Function Btn(f As Form, name As String) As Button
         Return CType(f.Controls.Find(name, True)(0), Button)
     End Function
