@@ -71,6 +71,8 @@ Namespace Global.System.Data.OleDb
         ' Dates written by Update take the same text form as everywhere else. The handler goes
         ' last, after the command builder's own.
         Private Sub CanonDates(sender As Object, e As RowUpdatingEventArgs)
+            ' No command for a row that was set to its own values (Modified, yet Unchanged here).
+            If e.Command Is Nothing Then Return
             For Each p As SqliteParameter In e.Command.Parameters
                 If TypeOf p.Value Is DateTime Then
                     p.DbType = DbType.String

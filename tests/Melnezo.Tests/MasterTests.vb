@@ -179,30 +179,24 @@ Public Class MasterTests
         Using d As New Dialogs(
             Sub(x)
                 If TypeOf x Is frmBankCSV Then
-                    Later(x, Sub()
-                                 Btn(x, "Cmd_csv_out").PerformClick()
-                                 Btn(x, "Cmd_CSV_Input").PerformClick()
-                             End Sub)
+                    Btn(x, "Cmd_csv_out").PerformClick()
+                    Btn(x, "Cmd_CSV_Input").PerformClick()
                 ElseIf TypeOf x Is csv_read Then
-                    Later(x, Sub()
-                                 Btn(x, "button1").PerformClick()
-                                 Btn(x, "btAddAll").PerformClick()
-                                 Btn(x, "bt_reg").PerformClick()
-                             End Sub)
+                    Btn(x, "button1").PerformClick()
+                    Btn(x, "btAddAll").PerformClick()
+                    Btn(x, "bt_reg").PerformClick()
                 ElseIf TypeOf x Is csv_dataview Then
-                    Later(x, Sub() Btn(x, "Cmd_Reg").PerformClick())
+                    Btn(x, "Cmd_Reg").PerformClick()
                 Else
                     ' The file dialog: the CSV just written, edited as a user would in a spreadsheet.
-                    Later(x, Sub()
-                                 File.WriteAllText(csv, File.ReadAllText(csv, sjis).Replace("駅前", "駅前通") & vbCrLf & "138,ゆうちょ銀行,ﾕｳﾁﾖ,19,〇一九,ｾﾞﾛｲﾁｷﾕｳ", sjis)
-                                 x.Controls.OfType(Of ComboBox)().First(Function(c) c.Text = "*.csv").Text = csv
-                                 x.Controls.OfType(Of Button)().First(Function(c) c.Text = "Open").PerformClick()
-                             End Sub)
+                    File.WriteAllText(csv, File.ReadAllText(csv, sjis).Replace("駅前", "駅前通") & vbCrLf & "138,ゆうちょ銀行,ﾕｳﾁﾖ,19,〇一九,ｾﾞﾛｲﾁｷﾕｳ", sjis)
+                    x.Controls.OfType(Of ComboBox)().First(Function(c) c.Text = "*.csv").Text = csv
+                    x.Controls.OfType(Of Button)().First(Function(c) c.Text = "Open").PerformClick()
                 End If
             End Sub)
             Press(f, Keys.F5)
             Press(f, Keys.F12)
-            Assert.Contains("新規：1件" & vbCrLf & "更新：3件", d.Messages(d.Messages.Count - 1))
+            Assert.Contains("新規：1件" & vbCrLf & "更新：3件", d.Messages.Last())
         End Using
         Assert.Equal({"1|0005|三菱銀行|ﾐﾂﾋﾞｼ|001|本店|ﾎﾝﾃﾝ", "2|0005|三菱銀行|ﾐﾂﾋﾞｼ|012|駅前通|ｴｷﾏｴ", "3|9900|ゆうちょ銀行|ﾕｳﾁﾖ|018|〇一八|",
                       "4|0138|ゆうちょ銀行|ﾕｳﾁﾖ|019|〇一九|ｾﾞﾛｲﾁｷﾕｳ"}, Rows("select * from 銀行マスタ order by SEQ"))
@@ -279,18 +273,11 @@ Public Class MasterTests
         Return CType(f.Controls.Find(name, True)(0), Button)
     End Function
 
-    ''' <summary>Works a modal form after its modal loop runs, so the message boxes it opens are answered too.</summary>
-    Private Shared Sub Later(f As Form, work As Action)
-        f.BeginInvoke(work)
-    End Sub
-
     ''' <summary>Picks a row in frmSelectBank and presses 選択.</summary>
     Private Shared Sub Pick(f As Form, row As Integer)
-        Later(f, Sub()
-                     Dim g = CType(f, frmSelectBank).DgvEx1
-                     g.CurrentCell = g(0, row)
-                     Btn(f, "CmdSelect").PerformClick()
-                 End Sub)
+        Dim g = CType(f, frmSelectBank).DgvEx1
+        g.CurrentCell = g(0, row)
+        Btn(f, "CmdSelect").PerformClick()
     End Sub
 
     Private Shared Sub SeedBanks()
