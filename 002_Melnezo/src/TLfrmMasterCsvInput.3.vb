@@ -66,6 +66,8 @@ Partial Public Class TLfrmMasterCsvInput
             wBuf_STR += "DELETE * FROM 摘要マスタ"
             Dim wCMD As New OleDbCommand(wBuf_STR, wCN)
             wCMD.ExecuteNonQuery()
+            wCMD.CommandText = "DELETE FROM CSV_Import_WKTable"
+            wCMD.ExecuteNonQuery()
 
             wStr1 = ""
             wStr1 = wStreamReader.ReadLine()
@@ -184,7 +186,7 @@ Partial Public Class TLfrmMasterCsvInput
 
                                     wTRDATE = Date.Parse(wNG_TXT)
                                 Else
-                                    wTRDATE = ""
+                                    wTRDATE = Nothing
                                 End If
 
                             Case 5
@@ -502,6 +504,7 @@ Partial Public Class TLfrmMasterCsvInput
 
             TxFileCpyMsg3.Text = "取込処理 終了"
             TxFileCount3.Refresh()
+            Return True
 
         Catch ex As System.IO.DriveNotFoundException ' ドライブが無かった場合のエラーをキャッチ   
             MsgBox(TxFilePath.Text & vbLf & vbLf & "ドライブが見つかりませんでした。", MsgBoxStyle.Information, "確認")
@@ -511,8 +514,8 @@ Partial Public Class TLfrmMasterCsvInput
             Return False
         Catch ex As System.IO.FileNotFoundException ' ファイルが無かった場合のエラーをキャッチ   
             MsgBox(TxFilePath.Text & TxFileName3.Text & vbLf & vbLf & "ファイルが見つかりませんでした。", MsgBoxStyle.Information, "確認")
-            TxFileCpyMsg1.Text = "取込処理 失敗"
-            TxFileCount1.Refresh()
+            TxFileCpyMsg3.Text = "取込処理 失敗"
+            TxFileCount3.Refresh()
             Return False
 
         End Try
@@ -573,6 +576,42 @@ Partial Public Class TLfrmMasterCsvInput
     End Sub
 End Class
 Partial Public Class TLfrmMasterCsvInput
+    ''' <summary>
+    ''' チェックした行の取込を実行する（３行目：摘要マスタ、７行目：決裁者マスタ）
+    ''' </summary>
     Private Sub 処理開始()
+        If CheckBox3.Checked Then Kakn500tbl_インポート()
+        If CheckBox7.Checked Then Komok500tbl_インポート()
+    End Sub
+
+    Private Sub TLfrmMasterCsvInput_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        txt取込年度.Text = mdl_nendo
+        TxFilePath.Text = Application.StartupPath & Path.DirectorySeparatorChar
+        For Each c As Control In GroupBox2.Controls
+            If c.Name.StartsWith("TxFile") Then c.Text = ""
+        Next
+        TxFileName3.Text = "Kakn500.csv"
+        TxFileName7.Text = "Komok500.csv"
+    End Sub
+
+    ''' <summary>
+    ''' 参照：フォルダを選び、そこにファイルがある行をチェックする
+    ''' </summary>
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        If FolderBrowserDialog1.ShowDialog(Me) = DialogResult.OK Then
+            TxFilePath.Text = FolderBrowserDialog1.SelectedPath.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar
+            CheckBox3.Checked = File.Exists(TxFilePath.Text & TxFileName3.Text)
+            CheckBox7.Checked = File.Exists(TxFilePath.Text & TxFileName7.Text)
+        End If
+    End Sub
+
+    Private Sub TLfrmMasterCsvInput_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        Select Case e.KeyCode
+            Case Keys.F1
+                Button15_Click(Me, Nothing)
+            Case Keys.F12
+                Button12.Select()
+                Button12_Click(Me, Nothing)
+        End Select
     End Sub
 End Class

@@ -309,8 +309,9 @@ Public Class frmKaikeiMeiM
         Dim current As DataGridView = CType(sender, DataGridView)
         With e
             ' Skips headers, the new-row placeholder and cells the user did not change, so the
-            ' empty checks below only fire on an edit.
-            If .RowIndex < 0 OrElse .RowIndex = current.NewRowIndex OrElse current.IsCurrentCellDirty = False Then
+            ' empty checks below only fire on an edit. Mono never sets IsCurrentCellDirty: an
+            ' unchanged value marks a cell the user did not change.
+            If .RowIndex < 0 OrElse .RowIndex = current.NewRowIndex OrElse .FormattedValue.ToString = current(.ColumnIndex, .RowIndex).FormattedValue.ToString Then
                 Exit Sub
             End If
             ' Only the code and the name are required; other columns may be left empty.
