@@ -24,12 +24,13 @@ Public Class DgvEx
     ''' <summary>
     ''' On Mono a grid bound to a DataTable adds its new row in a way that breaks on the next move (index
     ''' out of range, a value set on a row with no data) and adds a second row. There the row is added to
-    ''' the table first, so the move lands on a real row, and the grid's own adding is left out.
+    ''' the table first when the user moves there (not while the grid binds), so the move lands on a real
+    ''' row, and the grid's own adding is left out.
     ''' </summary>
     Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
         m_Depth += 1
         Try
-            If m_Depth = 1 AndAlso rowIndex >= 0 AndAlso rowIndex = NewRowIndex AndAlso MonoTable() IsNot Nothing Then MonoTable().Rows.Add()
+            If m_Depth = 1 AndAlso rowIndex >= 0 AndAlso rowIndex = NewRowIndex AndAlso ContainsFocus AndAlso MonoTable() IsNot Nothing Then MonoTable().Rows.Add()
             Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
         Finally
             m_Depth -= 1

@@ -257,15 +257,16 @@ Public Class MasterTests
     Public Sub TekiyoM_SavesTheRemarks()
         Start()
         Exec("insert into 摘要マスタ values(5,'消耗品購入')")
-        Dim f = Open(Of frmTekiyoM)()
-        Dim t = CType(f.DgvEx1.DataSource, DataTable)
-        ' Rows are added to the grid's table: Mono's grid loses what is typed into a bound new row.
-        t.Rows.Add(2, "会費徴収")
-        t.Rows.Add(3, "教材費")
-        Using d As New Dialogs()
-            Press(f, Keys.F12)
+        ' Opened modally as the menu opens it; typed into the grid's new row (numbered on entering).
+        Using d As New Dialogs(Sub(f)
+                                   Dim g = CType(f, frmTekiyoM).DgvEx1
+                                   g.CurrentCell = g.Rows(g.NewRowIndex).Cells(1)
+                                   g.CurrentCell.Value = "会費徴収"
+                                   CType(f, frmTekiyoM).Button12.PerformClick()
+                               End Sub)
+            Call New frmTekiyoM().ShowDialog()
         End Using
-        Assert.Equal({"1|消耗品購入", "2|会費徴収", "3|教材費"}, Rows("select * from 摘要マスタ order by 摘要コード"))
+        Assert.Equal({"1|消耗品購入", "2|会費徴収"}, Rows("select * from 摘要マスタ order by 摘要コード"))
         Assert.Equal({"摘要"}, Rows("select 処理名 from 処理履歴"))
     End Sub
 
