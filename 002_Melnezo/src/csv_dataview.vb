@@ -111,7 +111,8 @@ Public Class csv_dataview
         ' The text is clipped to the header width minus a 4-pixel right margin.
         rect.Width = dgv.RowHeadersWidth - 4
 
-        TextRenderer.DrawText(e.Graphics, (e.RowIndex + 1).ToString(), e.InheritedRowStyle.Font, rect, e.InheritedRowStyle.ForeColor, TextFormatFlags.Right Or TextFormatFlags.VerticalCenter)
+        ' Mono can hand a row style without its font to RowPrePaint; the grid's own font is used then.
+        TextRenderer.DrawText(e.Graphics, (e.RowIndex + 1).ToString(), If(e.InheritedRowStyle.Font, dgv.Font), rect, e.InheritedRowStyle.ForeColor, TextFormatFlags.Right Or TextFormatFlags.VerticalCenter)
     End Sub
 
     Private Sub Cmd_Close_Click(sender As Object, e As EventArgs) Handles Cmd_Close.Click
