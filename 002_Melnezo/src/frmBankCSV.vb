@@ -69,6 +69,8 @@ Public Class frmBankCSV
             Dim csv As New ClsCSV
 
             Dim filePath As String = System.IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "銀行登録.csv")
+            ' A Linux home may have no Desktop folder.
+            System.IO.Directory.CreateDirectory(System.IO.Path.GetDirectoryName(filePath))
             If csv.PutDataList(filePath, dataArray, False) Then
                 MessageBox.Show("銀行登録CSVをデスクトップに「銀行登録.csv」という名前で出力しました。", "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
@@ -195,7 +197,7 @@ Public Class frmBankCSV
                         If strWork <> "" AndAlso readRow(readCol.ColumnName).ToString.Length > 15 Then
                             ErrList.Add(readDt.Rows.IndexOf(readRow) + 1 & "行目の金融機関名ｶﾅが長すぎます。15文字まで入力可能です。")
                             Result = False
-                        ElseIf Not fncIsHalfKatakana(readRow(readCol.ColumnName).ToString) Then
+                        ElseIf strWork <> "" AndAlso Not fncIsHalfKatakana(readRow(readCol.ColumnName).ToString) Then
                             ErrList.Add(readDt.Rows.IndexOf(readRow) + 1 & "行目の金融機関名ｶﾅにｶﾅ以外の文字が含まれています。")
                             Result = False
                         Else
@@ -227,7 +229,7 @@ Public Class frmBankCSV
                         If strWork <> "" AndAlso readRow(readCol.ColumnName).ToString.Length > 15 Then
                             ErrList.Add(readDt.Rows.IndexOf(readRow) + 1 & "行目の支店ｶﾅが長すぎます。15文字まで入力可能です。")
                             Result = False
-                        ElseIf Not fncIsHalfKatakana(readRow(readCol.ColumnName).ToString) Then
+                        ElseIf strWork <> "" AndAlso Not fncIsHalfKatakana(readRow(readCol.ColumnName).ToString) Then
                             ErrList.Add(readDt.Rows.IndexOf(readRow) + 1 & "行目の支店名ｶﾅにｶﾅ以外の文字が含まれています。")
                             Result = False
                         Else
