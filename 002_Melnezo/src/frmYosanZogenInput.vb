@@ -162,6 +162,9 @@ Public Class frmYosanZogenInput
     '終了
     '------------------------------------------------------------------------------------------------------------------------
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        ' Mono validates every box on Close, not only the active one: closing from F1 or after an edit's save
+        ' goes through the button, whose focus txt_Validating lets pass.
+        Button1.Select()
         Me.Close()
     End Sub
     '-------------------------------------------------------------

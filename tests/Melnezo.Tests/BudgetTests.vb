@@ -126,6 +126,31 @@ Public Class BudgetTests
     End Sub
 
     <Fact>
+    Public Sub M3_BudgetChange_OpenedForASavedRow_SavesAnEditAndClosesAndDeletes()
+        ' As 収支/予算データ 検索・修正 opens it for a row of 支出予算: prSeq alone.
+        Entry(7, #5/10/2024#, "150002", "支出予算", 5000, "補正予算")
+        Entry(8, #5/11/2024#, "150002", "支出予算", 3000, "取消予定")
+        Using boxes As New Dialogs(Sub(f)
+                                       Dim z = DirectCast(f, frmYosanZogenInput)
+                                       If z.prSeq = 7 Then
+                                           z.txt予算額.Text = "7,000"
+                                           Handler(z, "Button12_Click")
+                                       Else
+                                           Handler(z, "Button3_Click")
+                                       End If
+                                   End Sub)
+            For Each seq In {7, 8}
+                Using z As New frmYosanZogenInput With {.prSeq = seq}
+                    z.ShowDialog()
+                End Using
+            Next
+            Assert.Equal({"本当に削除しますか？"}, boxes.Messages)
+        End Using
+        Assert.Equal({"7|7000|支出予算|一般会計"}, Rows("select SEQ,予算額,収支,項 from 会計管理"))
+        Assert.Equal("7を更新(予算額 5000 → 7,000)", Sql("select 内容 from 処理履歴").Rows(0)(0))
+    End Sub
+
+    <Fact>
     Public Sub M5_DataCheck_BuildsBothLedgersWithBalancesAndMonthTotals()
         Entry(1, #4/1/2024#, "150001", "支出予算", 100000, "当初予算額")
         Entry(2, #4/5/2024#, "100001", "収入", 50000, "4月分会費")
