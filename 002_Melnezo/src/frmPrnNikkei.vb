@@ -742,10 +742,11 @@ Public Class frmPrnNikkei
         End Using
 
         '１ミリメートルの線　
-        ' Millimetres as world units: under PageUnit Millimeter Mono's GDI+ places text in pixels. The
-        ' fonts are sized in world units (points * 25.4 / 72) for the same reason.
-        g.PageUnit = GraphicsUnit.Pixel
-        g.ScaleTransform(g.DpiX / 25.4F, g.DpiY / 25.4F)
+        ' Millimetres as world units: under PageUnit Millimeter Mono's GDI+ places text in pixels (in the
+        ' preview) or points (in print). The fonts are sized in world units (points * 25.4 / 72) for the same reason.
+        Dim dpi As Single = If(PrintDocument1.PrintController.IsPreview, g.DpiX, 72)
+        g.PageUnit = If(PrintDocument1.PrintController.IsPreview, GraphicsUnit.Pixel, GraphicsUnit.Point)
+        g.ScaleTransform(dpi / 25.4F, dpi / 25.4F)
         Dim font日計表 As New Font("ＭＳ 明朝", 20 * 25.4F / 72, FontStyle.Bold, GraphicsUnit.World)
 
 

@@ -526,12 +526,13 @@ Public Class frmPrnTukibetuSishutu
         End Using
 
         '印刷処理
-        ' Millimetres as world units: under PageUnit Millimeter Mono's GDI+ places text in pixels. The
-        ' fonts are sized in world units (points * 25.4 / 72) for the same reason.
-        g.PageUnit = System.Drawing.GraphicsUnit.Pixel
+        ' Millimetres as world units: under PageUnit Millimeter Mono's GDI+ places text in pixels (in the
+        ' preview) or points (in print). The fonts are sized in world units (points * 25.4 / 72) for the same reason.
+        Dim dpi As Single = If(PrintDocument1.PrintController.IsPreview, g.DpiX, 72)
+        g.PageUnit = If(PrintDocument1.PrintController.IsPreview, GraphicsUnit.Pixel, GraphicsUnit.Point)
         ' Mono's preview ignores Landscape and hands a portrait sheet: the page is then drawn turned on it.
-        If e.PageBounds.Width < e.PageBounds.Height Then g.TranslateTransform(e.PageBounds.Width * g.DpiX / 100, 0) : g.RotateTransform(90)
-        g.ScaleTransform(g.DpiX / 25.4F, g.DpiY / 25.4F)
+        If PrintDocument1.PrintController.IsPreview AndAlso e.PageBounds.Width < e.PageBounds.Height Then g.TranslateTransform(e.PageBounds.Width * dpi / 100, 0) : g.RotateTransform(90)
+        g.ScaleTransform(dpi / 25.4F, dpi / 25.4F)
         Dim fontTitl As New System.Drawing.Font("ＭＳ 明朝", 16 * 25.4F / 72, FontStyle.Bold, GraphicsUnit.World)
         Dim fontMida As New System.Drawing.Font("ＭＳ 明朝", 8 * 25.4F / 72, FontStyle.Bold, GraphicsUnit.World)
 
