@@ -40,11 +40,11 @@ Public Class frmCSVIO
     End Sub
 
     ''' <summary>
-    ''' Dispose closes the form and releases its controls.
+    ''' Close ends the dialog, so that the menu that opened it answers again.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         '終了
-        Me.Dispose()
+        Me.Close()
 
     End Sub
 

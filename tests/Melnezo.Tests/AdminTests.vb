@@ -198,4 +198,19 @@ Public Class AdminTests
         Assert.Contains(Path.Combine(Application.StartupPath, "DataSP2015", "Kaikei.mdb"), conn)
         Assert.False(File.Exists(acc))
     End Sub
+
+    <Fact>
+    Public Sub CsvIO_EndGivesBackAMenuThatOpensTheNextScreen()
+        Start()
+        Dim opened As New List(Of Type)
+        Using admin As New TLfrmMenu, d As New Dialogs(Sub(f)
+                                                           opened.Add(f.GetType())
+                                                           If TypeOf f Is frmCSVIO Then CType(f.Controls.Find("Button2", True)(0), Button).PerformClick() Else f.Close()
+                                                       End Sub)
+            admin.Show()
+            admin.Button14.PerformClick()
+            admin.Button12.PerformClick()
+        End Using
+        Assert.Equal({GetType(frmCSVIO), GetType(TLfrmRirekiChk)}, opened)
+    End Sub
 End Class
