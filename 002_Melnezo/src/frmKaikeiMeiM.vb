@@ -365,7 +365,8 @@ Public Class frmKaikeiMeiM
         End With
     End Sub
 
-    Private Sub DgvEx1_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvEx1.CellValidated
+    ' Also at CellEndEdit: Mono raises CellValidated before the typed value is written into the row.
+    Private Sub DgvEx1_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvEx1.CellValidated, DgvEx1.CellEndEdit
         Dim current As DataGridView = CType(sender, DataGridView)
         If e.RowIndex < 0 OrElse _bindingsorce.Current Is Nothing Then
             Exit Sub
