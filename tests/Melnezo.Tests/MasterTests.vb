@@ -120,9 +120,34 @@ Public Class MasterTests
     End Sub
 
     ''' <summary>
+    ''' M11: a row is checked when the user leaves it: one without 目 stops the move, one repeating another
+    ''' row's 項/目/節 stops F12 before anything is saved, and a code in use is refused in the new row too.
+    ''' </summary>
+    <Fact>
+    Public Sub KaikeiM_RefusesAnIncompleteOrRepeatedRowBeforeSaving()
+        Start()
+        Dim f = Open(Of frmKaikeiM)()
+        Dim g = f.DgvEx1
+        Using d As New Dialogs(Sub(x) x.Close())
+            Type(g, 0, "gコード", "1101") : Type(g, 0, "g項", "一般会計") : Type(g, 0, "g目", "教育費") : Type(g, 0, "g節", "消耗品")
+            Type(g, 1, "gコード", "1101")
+            Type(g, 1, "gコード", "1102") : Type(g, 1, "g項", "一般会計")
+            g.CurrentCell = g("gコード", 0)
+            Assert.Equal(1, g.CurrentCellAddress.Y)
+            Type(g, 1, "g目", "教育費") : Type(g, 1, "g節", "消耗品")
+            Press(f, Keys.F12)
+            Assert.Empty(Rows("select * from 会計科目マスタ"))
+            Type(g, 1, "g節", "備品")
+            Press(f, Keys.F12)
+            Assert.Equal({"登録済のコードです。別のコードを入力してください。", "科目名(目)を入力して下さい。 コード(1102)", "登録済の費目です。 コード(1101)"}, d.Messages)
+        End Using
+        Assert.Equal({"1101|消耗品", "1102|備品"}, Rows("select 会計名コード,節 from 会計科目マスタ order by 会計名コード"))
+    End Sub
+
+    ''' <summary>
     ''' M11 会計名登録 (also A1 of the admin menu): the bank and branch of an account are picked in
-    ''' frmSelectBank, a code in use or a non-numeric number is refused, and F12 saves the accounts and
-    ''' renames the 項 in 会計科目マスタ.
+    ''' frmSelectBank or typed, a code in use or a non-numeric number is refused, and F12 saves the accounts
+    ''' and renames the 項 in 会計科目マスタ.
     ''' </summary>
     <Fact>
     Public Sub KaikeiMeiM_GivesEachAccountItsBankAccount()
@@ -142,11 +167,13 @@ Public Class MasterTests
             Type(g, 1, "gコード", "2")
             Type(g, 1, "kouzaNo", "12a")
             Type(g, 1, "kouzaNo", "")
+            ' typed codes are padded, and the bank and branch looked up
+            Type(g, 1, "itakuCD", "123") : Type(g, 1, "bankCD", "5") : Type(g, 1, "shitenCD", "1")
             Press(f, Keys.F12)
             Assert.Equal({"登録済のコードです。別のコードを入力してください。", "番号は数字のみ入力可能です。"}, d.Messages)
         End Using
-        Assert.Equal({"1|一般会計Ａ|0005|三菱銀行|ﾐﾂﾋﾞｼ|012|駅前|ｴｷﾏｴ", "2|PTA会計||||||"},
-                     Rows("select 項１,項,bankCD,bankName,bankKana,shitenCD,shitenName,shitenKana from 同一通帳管理 order by 項１"))
+        Assert.Equal({"1|一般会計Ａ||0005|三菱銀行|ﾐﾂﾋﾞｼ|012|駅前|ｴｷﾏｴ", "2|PTA会計|0000000123|0005|三菱銀行|ﾐﾂﾋﾞｼ|001|本店|ﾎﾝﾃﾝ"},
+                     Rows("select 項１,項,itakuCD,bankCD,bankName,bankKana,shitenCD,shitenName,shitenKana from 同一通帳管理 order by 項１"))
         Assert.Equal({"一般会計Ａ"}, Rows("select 項 from 会計科目マスタ"))
     End Sub
 
@@ -158,12 +185,15 @@ Public Class MasterTests
     Public Sub BankM_SavesBanksAndReadsItsOwnCsvBack()
         Start()
         Dim f = Open(Of frmBankM)()
-        Dim t = CType(CType(f.DgvEx1.DataSource, BindingSource).DataSource, DataTable)
-        ' Rows are added to the grid's table: Mono's grid loses what is typed into a bound new row.
-        t.Rows.Add(Nothing, "0005", "三菱銀行", "ﾐﾂﾋﾞｼ", "001", "本店", "ﾎﾝﾃﾝ")
-        t.Rows.Add(Nothing, "0005", "三菱銀行", "ﾐﾂﾋﾞｼ", "012", "駅前", "ｴｷﾏｴ")
-        t.Rows.Add(Nothing, "9900", "ゆうちょ銀行", "ﾕｳﾁﾖ", "018", "〇一八", "")
         Using d As New Dialogs()
+            ' Typed into the grid's new row, cell by cell.
+            For Each line In {"0005,三菱銀行,ﾐﾂﾋﾞｼ,001,本店,ﾎﾝﾃﾝ", "0005,三菱銀行,ﾐﾂﾋﾞｼ,012,駅前,ｴｷﾏｴ", "9900,ゆうちょ銀行,ﾕｳﾁﾖ,018,〇一八"}
+                Dim row = f.DgvEx1.NewRowIndex
+                Dim values = line.Split(","c)
+                For c = 0 To values.Length - 1
+                    Type(f.DgvEx1, row, f.DgvEx1.Columns(c).Name, values(c))
+                Next
+            Next
             Type(f.DgvEx1, 0, "bankCD", "12a")
             Type(f.DgvEx1, 0, "bankCD", "0005")
             Type(f.DgvEx1, 1, "shitenKana", "えきまえ")
@@ -252,19 +282,28 @@ Public Class MasterTests
                      Rows("select SEQ,itakuCD,bankCD,bankName,bankKana,shitenCD,shitenName,shitenKana,kouzaType,kouzaNo,irainin from 基本情報"))
     End Sub
 
-    ''' <summary>M12: 摘要 rows are numbered by position when shown and saved with F12.</summary>
+    ''' <summary>
+    ''' M12: 摘要 rows are numbered by position when shown; F3 removes a row (the middle one, then the last),
+    ''' a new row entered and left untouched is dropped, and F12 saves a typed row and deletes the removed.
+    ''' </summary>
     <Fact>
-    Public Sub TekiyoM_SavesTheRemarks()
+    Public Sub TekiyoM_SavesTheRemarksAndDeletesTheRemovedRows()
         Start()
         Exec("insert into 摘要マスタ values(5,'消耗品購入')")
-        ' Opened modally as the menu opens it; typed into the grid's new row (numbered on entering).
-        Using d As New Dialogs(Sub(f)
-                                   Dim g = CType(f, frmTekiyoM).DgvEx1
-                                   g.CurrentCell = g.Rows(g.NewRowIndex).Cells(1)
-                                   g.CurrentCell.Value = "会費徴収"
-                                   CType(f, frmTekiyoM).Button12.PerformClick()
-                               End Sub)
-            Call New frmTekiyoM().ShowDialog()
+        Exec("insert into 摘要マスタ values(7,'会費')")
+        Exec("insert into 摘要マスタ values(9,'印刷代')")
+        Dim f = Open(Of frmTekiyoM)()
+        Dim g = f.DgvEx1
+        Using d As New Dialogs()
+            g.Focus()
+            g.CurrentCell = g(1, 1)
+            Press(f, Keys.F3)
+            Press(f, Keys.F3)
+            g.CurrentCell = g(1, g.NewRowIndex)
+            g.CurrentCell = g(1, 0)
+            Type(g, g.NewRowIndex, "g支払先", "会費徴収")
+            Press(f, Keys.F12)
+            Assert.Equal({"削除しますか？", "削除しますか？"}, d.Messages)
         End Using
         Assert.Equal({"1|消耗品購入", "2|会費徴収"}, Rows("select * from 摘要マスタ order by 摘要コード"))
         Assert.Equal({"摘要"}, Rows("select 処理名 from 処理履歴"))
