@@ -489,6 +489,14 @@ Module Module1
 
 
         r = 1
+        Using cnn As New System.Data.OleDb.OleDbConnection(mdl_conn)
+            Using cmd As New System.Data.OleDb.OleDbCommand("select " & pChosho & "調書 from 出力調書マスタ where 項１=?", cnn)
+                cmd.Parameters.AddWithValue("?", pKou1)
+                cnn.Open()
+                Dim v As Object = cmd.ExecuteScalar()
+                If v IsNot Nothing Then r = If(fncNulRep0(v) = 0, 0, 1)
+            End Using
+        End Using
         Return r
 
     End Function

@@ -185,6 +185,42 @@ Public Class EntryTests
     End Sub
 
     <Fact>
+    Public Sub M1_LeavingPrintsThe支出調書OfTheBooksM9LeftOn()
+        Exec("insert into 同一通帳管理 (項１, 項, 年度) values (?, ?, ?)", "2", "特別会計", 2024)
+        Ledger(1, 1, New Date(2024, 5, 12), "120101", "需用費", "消耗品費", "支出", "コピー用紙", "文具店", 5400)
+        Ledger(2, 1, New Date(2024, 5, 20), "220101", "備品費", "備品費", "支出", "譜面台", "楽器店", 8800)
+        Exec("update 会計管理 set 支出調書 = 1")
+        Exec("insert into 書式決裁者マスタ values (2, '校長', '教頭', '事務長', '', '', '', '')")
+        Dim printed As String = Nothing, pages As Integer
+        Using s As New Screens()
+            ' Book 1: 収入 on, 支出 off; book 2: 支出 on.
+            s.Work(GetType(frmChoshoSeetei)) = Sub(f)
+                                                   Dim c = CType(f, frmChoshoSeetei)
+                                                   c.DgvEx1.Rows(0).Cells(4).Value = True
+                                                   c.DgvEx1.Rows(1).Cells(2).Value = True
+                                                   Handler(c, "frmChoshoSeetei_KeyDown", New KeyEventArgs(Keys.F12))
+                                               End Sub
+            s.Work(GetType(frmShusiInput3)) = Sub(f) Handler(f, "Button1_Click")
+            s.Work(GetType(frmPrnChosho)) = Sub(f) Handler(f, "Button1_Click")
+            s.Work(GetType(PrintPreviewDialog)) = Sub(f)
+                                                      Dim ctl As New Drawing.Printing.PreviewPrintController
+                                                      Dim doc = CType(f, PrintPreviewDialog).Document
+                                                      doc.PrintController = ctl
+                                                      doc.Print()
+                                                      pages = ctl.GetPreviewPageInfo().Length
+                                                      printed = String.Join(" ", Rows("select 会計名コード, 摘要Ｓ from wk調書"))
+                                                      f.Close()
+                                                  End Sub
+            Dim choices As New frmChoshoSeetei
+            choices.ShowDialog()
+            Dim entry As New frmShusiInput3
+            entry.ShowDialog()
+            Assert.Empty(s.Messages)
+        End Using
+        Assert.Equal((1, "220101|譜面台"), (pages, printed))
+    End Sub
+
+    <Fact>
     Public Sub M1_Checks_DateInTheYear_BoxRanges_CodeInTheMaster_AmountAnd摘要()
         ' The year runs from the start month's first day to the last day of the start month a year on.
         Assert.Equal({False, True, True, False},
