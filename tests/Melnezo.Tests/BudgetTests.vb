@@ -196,8 +196,6 @@ Public Class BudgetTests
 
     <Fact>
     Public Sub M6_DailyReport_PagesIncomeThenExpenseWithPassbookBalances()
-        Exec("insert into 書式決裁者マスタ (区分,決裁者１,決裁者２,決裁者３) values(5,'校長','事務長','担当')")
-        Exec("insert into 書式決裁者マスタ (区分,決裁者１,決裁者２,決裁者３) values(6,'校長','教頭','担当')")
         Entry(1, #4/5/2024#, "100001", "収入", 50000, "前の日の会費")
         For i = 2 To 51
             Entry(i, #5/2/2024#, If(i Mod 2 = 0, "100001", "100002"), "収入", 100, "会費" & i)
@@ -218,9 +216,13 @@ Public Class BudgetTests
                                            Dim doc = DirectCast(f, PrintPreviewDialog).Document
                                            EachShowing(f, Sub()
                                                               Dim t = Sql("select 項,支出額Ｓ,通帳残額Ｓ,SEQK from wk日計表 order by SEQ")
-                                                              printed.Add(PageCount(doc) & " " & String.Join(",", t.Rows.Cast(Of DataRow).
-                                                                  Where(Function(r) CInt(r("SEQK")) = 0 OrElse CInt(r("SEQK")) > 50).
-                                                                  Select(Function(r) (r(0) & " " & r(1).Trim() & " " & If(CInt(r(3)) > 0, r(2).Trim(), "")).Trim())))
+                                                              Try
+                                                                  printed.Add(PageCount(doc) & " " & String.Join(",", t.Rows.Cast(Of DataRow).
+                                                                      Where(Function(r) CInt(r("SEQK")) = 0 OrElse CInt(r("SEQK")) > 50).
+                                                                      Select(Function(r) (r(0) & " " & r(1).Trim() & " " & If(CInt(r(3)) > 0, r(2).Trim(), "")).Trim())))
+                                                              Catch ex As Reflection.TargetInvocationException
+                                                                  printed.Add(ex.InnerException.Message)
+                                                              End Try
                                                               f.Close()
                                                           End Sub)
                                        End If

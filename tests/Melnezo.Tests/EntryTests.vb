@@ -155,7 +155,6 @@ Public Class EntryTests
         Ledger(1, 1, New Date(2024, 5, 12), "120101", "需用費", "消耗品費", "支出", "コピー用紙", "文具店", 5400)
         Ledger(2, 2, New Date(2024, 5, 20), "120101", "需用費", "消耗品費", "支出", "トナー", "文具店", 1200)
         Exec("update 会計管理 set 支出調書 = 1")
-        Exec("insert into 書式決裁者マスタ values (2, '校長', '教頭', '事務長', '', '', '', '')")
         ' The pages of the 支出 preview drawn at 100 dpi, and the ink found where the title stands (x 82-130 mm, y 20-28 mm).
         Dim inked As New List(Of Boolean)
         Using s As New Screens()
@@ -190,7 +189,6 @@ Public Class EntryTests
         Ledger(1, 1, New Date(2024, 5, 12), "120101", "需用費", "消耗品費", "支出", "コピー用紙", "文具店", 5400)
         Ledger(2, 1, New Date(2024, 5, 20), "220101", "備品費", "備品費", "支出", "譜面台", "楽器店", 8800)
         Exec("update 会計管理 set 支出調書 = 1")
-        Exec("insert into 書式決裁者マスタ values (2, '校長', '教頭', '事務長', '', '', '', '')")
         Dim printed As String = Nothing, pages As Integer
         Using s As New Screens()
             ' Book 1: 収入 on, 支出 off; book 2: 支出 on.

@@ -52,6 +52,14 @@ CREATE TABLE 摘要マスタ予算 (摘要コード INTEGER PRIMARY KEY NOT NULL
 CREATE TABLE 書式決裁者マスタ (
   区分 INTEGER DEFAULT 0, 決裁者１ Text(20), 決裁者２ Text(20), 決裁者３ Text(20), 決裁者４ Text(20),
   決裁者５ Text(20), 決裁者６ Text(20), 決裁者７ Text(20));
+-- One row per 区分 as 決裁者登録 saves them with every box empty: the 調書 and 日計表 prints read them.
+INSERT INTO 書式決裁者マスタ VALUES (1, '', '', '', '', '', '', '');
+INSERT INTO 書式決裁者マスタ VALUES (2, '', '', '', '', '', '', '');
+INSERT INTO 書式決裁者マスタ VALUES (3, '', '', '', '', '', '', '');
+INSERT INTO 書式決裁者マスタ VALUES (4, '', '', '', '', '', '', '');
+INSERT INTO 書式決裁者マスタ VALUES (5, '', '', '', '', '', '', '');
+INSERT INTO 書式決裁者マスタ VALUES (6, '', '', '', '', '', '', '');
+INSERT INTO 書式決裁者マスタ VALUES (7, '', '', '', '', '', '', '');
 
 CREATE TABLE 出力調書マスタ (
   項１ Text(1) PRIMARY KEY NOT NULL, 項 Text(10), 支出調書 INTEGER DEFAULT 0, 戻入調書 INTEGER DEFAULT 0,
