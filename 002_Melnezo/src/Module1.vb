@@ -443,6 +443,14 @@ Module Module1
             End Using
         End Using
     End Sub
+    ''' <summary>
+    ''' 入力の無い新行（一覧の最後の空行）を表から除く：一覧の登録（F12）はそれを登録しない
+    ''' </summary>
+    Public Sub sub空行除外(ByVal pTable As DataTable)
+        For Each r As DataRow In pTable.Select("", "", DataViewRowState.Added)
+            If r.ItemArray.All(AddressOf IsDBNull) Then pTable.Rows.Remove(r)
+        Next
+    End Sub
     Public Sub sub履歴登録(ByVal pMsg As String, ByVal pShori As String)
         Using cnn As New System.Data.OleDb.OleDbConnection
 

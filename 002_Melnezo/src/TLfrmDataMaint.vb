@@ -62,10 +62,7 @@ Public Class TLfrmDataMaint
         If wdb Is Nothing Then Exit Sub
         DgvEx1.EndEdit()
         BindingContext(wdb.pTable).EndCurrentEdit()
-        ' 入力の無い新行（一覧の最後の空行）は登録しない
-        For Each r As DataRow In wdb.pTable.Select("", "", DataViewRowState.Added)
-            If r.ItemArray.All(AddressOf IsDBNull) Then wdb.pTable.Rows.Remove(r)
-        Next
+        Call sub空行除外(wdb.pTable)
         wdb.update()
         Call sub履歴登録(cmbTable.Text, Me.Text)
         ' 登録後の内容を読み直す

@@ -54,10 +54,7 @@ Public Class TLfrmGengo
     Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
         DgvEx1.EndEdit()
         BindingContext(wTable).EndCurrentEdit()
-        ' 入力の無い新行（一覧の最後の空行）は登録しない
-        For Each r As DataRow In wTable.Select("", "", DataViewRowState.Added)
-            If r.ItemArray.All(AddressOf IsDBNull) Then wTable.Rows.Remove(r)
-        Next
+        Call sub空行除外(wTable)
         For Each r As DataRow In wTable.Rows
             If r.RowState <> DataRowState.Deleted AndAlso (Not IsNumeric(r("NO")) OrElse r("元号").ToString.Trim = "" OrElse Not IsNumeric(r("開始西暦年"))) Then
                 MessageBox.Show("NO・元号・開始西暦年を入力してください", "入力チェック")

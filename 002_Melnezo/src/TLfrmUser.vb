@@ -80,10 +80,7 @@ Public Class TLfrmUser
     Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
         DgvEx1.EndEdit()
         BindingContext(wTable).EndCurrentEdit()
-        ' 入力の無い新行（一覧の最後の空行）は登録しない
-        For Each r As DataRow In wTable.Select("", "", DataViewRowState.Added)
-            If r.ItemArray.All(AddressOf IsDBNull) Then wTable.Rows.Remove(r)
-        Next
+        Call sub空行除外(wTable)
         For Each r As DataRow In wTable.Rows
             If r.RowState <> DataRowState.Deleted AndAlso (r("user").ToString.Trim = "" OrElse r("pass").ToString = "") Then
                 MessageBox.Show("ユーザーとパスワードを入力してください", "入力チェック")
