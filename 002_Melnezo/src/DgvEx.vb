@@ -51,7 +51,7 @@ Public Class DgvEx
         Try
             If m_Depth = 1 AndAlso rowIndex >= 0 AndAlso ContainsFocus AndAlso IsMono() AndAlso Not m_Removing Then
                 If rowIndex <> CurrentCellAddress.Y AndAlso CurrentCellAddress.Y >= 0 Then
-                    If Not EndEdit() OrElse Not RowValidated() Then Return False
+                    If Not EndEdit() OrElse Not ValidateCurrentRow() Then Return False
                 End If
                 If rowIndex = NewRowIndex AndAlso MonoTable() IsNot Nothing Then
                     If m_Added IsNot Nothing AndAlso Not m_Typed Then
@@ -80,7 +80,7 @@ Public Class DgvEx
     ''' untouched is dropped.
     ''' </summary>
     Protected Overrides Sub OnValidating(ByVal e As System.ComponentModel.CancelEventArgs)
-        If IsMono() AndAlso CurrentCellAddress.Y >= 0 AndAlso Not RowValidated() Then
+        If IsMono() AndAlso CurrentCellAddress.Y >= 0 AndAlso Not ValidateCurrentRow() Then
             e.Cancel = True
             Exit Sub
         End If
@@ -88,7 +88,7 @@ Public Class DgvEx
         MyBase.OnValidating(e)
     End Sub
 
-    Private Function RowValidated() As Boolean
+    Private Function ValidateCurrentRow() As Boolean
         If m_RowValidating Then Return True
         m_RowValidating = True
         Try
