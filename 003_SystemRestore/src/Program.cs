@@ -48,7 +48,7 @@ namespace SystemRestore
             string tmmyDataPath = Path.Combine(myDocuments , "MelneZo");
 
 
-            if (!FolderExists(tmmyDataPath))
+            if (!FolderExists(tmmyDataPath) || !FolderExists(Path.Combine(tmmyDataPath, "dataSP2015")))
             {
                 return (int)KekkaEnum.成功;
             }
