@@ -65,6 +65,9 @@ namespace SystemRestore.Tests
             Assert.Equal(0, Run());
             Directory.CreateDirectory(InstData);
             Assert.Equal(0, Run());
+            // Documents\MelneZo without its dataSP2015 folder is a missing backup too.
+            Directory.CreateDirectory(Path.GetDirectoryName(Backup));
+            Assert.Equal(0, Run());
             Assert.Empty(Directory.GetFiles(InstData));
         }
     }
