@@ -1,7 +1,7 @@
 Imports System.Drawing.Printing
 
 ''' <summary>
-''' M2 予算入力, M3 予算増減入力, M5 データ確認, M6 日計表, M7 月別支出一覧表, M8 決算書・備考: behind the licence,
+''' 予算入力, 予算増減入力, データ確認, 日計表, 月別支出一覧表, 決算書・備考: behind the licence,
 ''' on a fresh database, fiscal year 令和6 (2024/4/1 - 2025/4/30), each opened from the main menu.
 ''' </summary>
 Public Class BudgetTests

@@ -2,7 +2,7 @@ Imports System.ComponentModel
 Imports System.Reflection
 
 ''' <summary>
-''' M1 収支データ入力, M4 収支/予算データ 検索・修正, M9 出力調書指定: behind the licence, on a fresh database
+''' 収支データ入力, 収支/予算データ 検索・修正, 出力調書指定: behind the licence, on a fresh database
 ''' with one book (項１ 1, 一般会計) and an income and an expense account in fiscal year 2024 (令和6).
 ''' </summary>
 Public Class EntryTests

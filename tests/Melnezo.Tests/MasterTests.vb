@@ -1,8 +1,8 @@
 Imports System.Reflection
 
 ''' <summary>
-''' The masters behind the main menu: 決裁者 (M10), 会計名 (M11), 摘要 (M12), 銀行・支店 (M13),
-''' 基本情報 (M14), and the carry-over of the 会計名 masters into a later year (M15).
+''' The masters behind the main menu: 決裁者, 会計名, 摘要, 銀行・支店,
+''' 基本情報, and the carry-over of the 会計名 masters into a later year.
 ''' </summary>
 Public Class MasterTests
 
@@ -42,7 +42,7 @@ Public Class MasterTests
         Application.DoEvents()
     End Sub
 
-    ''' <summary>M10: the seven 区分 rows of 書式決裁者マスタ are saved with F12 and shown again.</summary>
+    ''' <summary>The seven 区分 rows of 書式決裁者マスタ are saved with F12 and shown again.</summary>
     <Fact>
     Public Sub Kessaisha_SavesTheSignersOfEachForm()
         Start()
@@ -62,7 +62,7 @@ Public Class MasterTests
         g.Close()
     End Sub
 
-    ''' <summary>M15: the year change copies the latest year's 会計科目マスタ and 同一通帳管理 rows into the new year, once.</summary>
+    ''' <summary>The year change copies the latest year's 会計科目マスタ and 同一通帳管理 rows into the new year, once.</summary>
     <Fact>
     Public Sub CarryOver_CopiesTheAccountsIntoTheNewYear()
         Start()
@@ -80,7 +80,7 @@ Public Class MasterTests
 
     ''' <summary>A button of a form, found by name.</summary>
     ''' <summary>
-    ''' M11: 項/目/節 rows typed in the grid are saved with F12, which renames them in 会計管理 and writes
+    ''' 会計名: 項/目/節 rows typed in the grid are saved with F12, which renames them in 会計管理 and writes
     ''' 同一通帳管理 from frmKaikeiM2; a ticked row is removed with F9 and gone after the next F12.
     ''' </summary>
     <Fact>
@@ -120,7 +120,7 @@ Public Class MasterTests
     End Sub
 
     ''' <summary>
-    ''' M11: a row is checked when the user leaves it: one without 目 stops the move, one repeating another
+    ''' 会計名: a row is checked when the user leaves it: one without 目 stops the move, one repeating another
     ''' row's 項/目/節 stops F12 before anything is saved, and a code in use is refused in the new row too.
     ''' </summary>
     <Fact>
@@ -145,7 +145,7 @@ Public Class MasterTests
     End Sub
 
     ''' <summary>
-    ''' M11 会計名登録 (also A1 of the admin menu): the bank and branch of an account are picked in
+    ''' 会計名登録 (also on the admin menu): the bank and branch of an account are picked in
     ''' frmSelectBank or typed, a code in use or a non-numeric number is refused, and F12 saves the accounts
     ''' and renames the 項 in 会計科目マスタ.
     ''' </summary>
@@ -178,7 +178,7 @@ Public Class MasterTests
     End Sub
 
     ''' <summary>
-    ''' M13: 銀行マスタ rows are saved with F12 (a non-numeric code refused); the CSV written by CSV管理 reads
+    ''' 銀行・支店名登録: 銀行マスタ rows are saved with F12 (a non-numeric code refused); the CSV written by CSV管理 reads
     ''' back through csv_read, and an edited copy merges into the grid (one updated, one new) and is saved.
     ''' </summary>
     <Fact>
@@ -254,7 +254,7 @@ Public Class MasterTests
     End Sub
 
     ''' <summary>
-    ''' M14: the school's own account: bank and branch from frmSelectBank (F7, F8), codes padded when left,
+    ''' 基本情報登録: the school's own account: bank and branch from frmSelectBank (F7, F8), codes padded when left,
     ''' a non-numeric bank code refused, and F12 writes 基本情報 row 1.
     ''' </summary>
     <Fact>
@@ -283,7 +283,7 @@ Public Class MasterTests
     End Sub
 
     ''' <summary>
-    ''' M12: 摘要 rows are numbered by position when shown; F3 removes a row (the middle one, then the last),
+    ''' 摘要 rows are numbered by position when shown; F3 removes a row (the middle one, then the last),
     ''' a new row entered and left untouched is dropped, and F12 saves a typed row and deletes the removed.
     ''' </summary>
     <Fact>

@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Text
 
 ''' <summary>
-''' M16 net banking transfer file, M17 its reprint, M18 CSV out/in, A12 収支 CSV exchange: behind the
+''' The net banking transfer file and its reprint, CSV out/in, the admin menu's 収支 CSV exchange: behind the
 ''' licence, on a fresh database, in the fiscal year 令和6 (2024).
 ''' </summary>
 Public Class NetBankingCsvTests

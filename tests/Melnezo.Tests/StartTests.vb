@@ -1,5 +1,5 @@
 ''' <summary>
-''' M0 login, the main menu's set-up, M15 year switch, M19 backup, M20 compaction: behind the licence,
+''' Login, the main menu's set-up, year switch, backup, compaction: behind the licence,
 ''' on a fresh database.
 ''' </summary>
 Public Class StartTests

@@ -5,7 +5,7 @@ using Xunit;
 
 namespace SystemRestore.Tests
 {
-    // R1: runs SystemRestore.exe as its users run it, under Mono, with HOME (Documents) and the
+    // Runs SystemRestore.exe as its users run it, under Mono, with HOME (Documents) and the
     // working directory (where "C:\MelneZo2021" is a folder so named) in a temporary place.
     public class RestoreTests : IDisposable
     {

@@ -3,7 +3,7 @@ Imports System.Diagnostics
 Imports VupPg
 
 ''' <summary>
-''' V1, V2: Form1's own handlers on folders laid out under a temporary "drive".
+''' 検索 and アップデート実行: Form1's own handlers on folders laid out under a temporary "drive".
 ''' </summary>
 Public Class Form1Tests
     Implements IDisposable
