@@ -67,7 +67,7 @@ Public Class BudgetTests
     End Function
 
     <Fact>
-    Public Sub M2_BudgetInput_SavesIncomeThenExpenseWithTheIncomeTotalHandedOn()
+    Public Sub BudgetInput_SavesIncomeThenExpenseWithTheIncomeTotalHandedOn()
         ' Last year's expense budget gives 前年度予算額 and, with F8, its remark.
         Exec("insert into 会計管理 (年度,年月日,会計名コード,摘要,支払先,予算額,SEQ,予算取込フラグ,収支,西暦年度) values(5,#2023/04/01#,'150001','当初予算額','前年の備考',90000,1,1,'支出予算',2023)")
         Exec("update 会計管理 set 項='一般会計',目='需用費',節='消耗品費'")
@@ -95,7 +95,7 @@ Public Class BudgetTests
     End Sub
 
     <Fact>
-    Public Sub M3_BudgetChange_RefusesADayOutsideTheYearThenSavesTheChange()
+    Public Sub BudgetChange_RefusesADayOutsideTheYearThenSavesTheChange()
         Exec("insert into 摘要マスタ予算 values(1,'補正予算')")
         Using boxes As New Dialogs(Sub(f)
                                        If TypeOf f Is frmShusiInput1 Then
@@ -126,7 +126,7 @@ Public Class BudgetTests
     End Sub
 
     <Fact>
-    Public Sub M3_BudgetChange_OpenedForASavedRow_SavesAnEditAndClosesAndDeletes()
+    Public Sub BudgetChange_OpenedForASavedRow_SavesAnEditAndClosesAndDeletes()
         ' As 収支/予算データ 検索・修正 opens it for a row of 支出予算: prSeq alone.
         Entry(7, #5/10/2024#, "150002", "支出予算", 5000, "補正予算")
         Entry(8, #5/11/2024#, "150002", "支出予算", 3000, "取消予定")
@@ -151,7 +151,7 @@ Public Class BudgetTests
     End Sub
 
     <Fact>
-    Public Sub M5_DataCheck_BuildsBothLedgersWithBalancesAndMonthTotals()
+    Public Sub DataCheck_BuildsBothLedgersWithBalancesAndMonthTotals()
         Entry(1, #4/1/2024#, "150001", "支出予算", 100000, "当初予算額")
         Entry(2, #4/5/2024#, "100001", "収入", 50000, "4月分会費")
         Entry(3, #4/10/2024#, "150001", "支出", 12000, "コピー用紙")
@@ -195,7 +195,7 @@ Public Class BudgetTests
     End Sub
 
     <Fact>
-    Public Sub M6_DailyReport_PagesIncomeThenExpenseWithPassbookBalances()
+    Public Sub DailyReport_PagesIncomeThenExpenseWithPassbookBalances()
         Entry(1, #4/5/2024#, "100001", "収入", 50000, "前の日の会費")
         For i = 2 To 51
             Entry(i, #5/2/2024#, If(i Mod 2 = 0, "100001", "100002"), "収入", 100, "会費" & i)
@@ -237,7 +237,7 @@ Public Class BudgetTests
     End Sub
 
     <Fact>
-    Public Sub M7_MonthlyExpense_FillsThirteenMonthColumnsFromTheStartMonth()
+    Public Sub MonthlyExpense_FillsThirteenMonthColumnsFromTheStartMonth()
         Entry(1, #4/1/2024#, "150001", "支出予算", 100000, "当初予算額")
         Entry(2, #4/10/2024#, "150001", "支出", 12000, "コピー用紙")
         Entry(3, #5/2/2024#, "150002", "支出", 5000, "印刷代")
@@ -268,7 +268,7 @@ Public Class BudgetTests
     End Sub
 
     <Fact>
-    Public Sub M7_MonthlyExpense_KeepsTheTotalsOfEach項OfAPassbookApartWhenTheyShareA目()
+    Public Sub MonthlyExpense_KeepsTheTotalsOfEach項OfAPassbookApartWhenTheyShareA目()
         ' 旅行会計 and PTA会計 share a passbook and both have the 目 旅行費.
         Entry(1, #4/10/2024#, "250001", "支出", 12000, "バス")
         Entry(2, #5/2/2024#, "350001", "支出", 8000, "補助")
@@ -288,7 +288,7 @@ Public Class BudgetTests
     End Sub
 
     <Fact>
-    Public Sub M8_SettlementRemarks_ListsThisYearsAccountsAndSavesARemark()
+    Public Sub SettlementRemarks_ListsThisYearsAccountsAndSavesARemark()
         Exec("insert into wk決算書備考 values('150001','消耗品費','需用費','昨年の備考',2,'一般会計',2023)")
         Exec("insert into wk決算書備考 values('199999','旧科目','旧','消える',2,'一般会計',2024)")
         Dim grids = ""

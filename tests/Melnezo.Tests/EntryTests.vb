@@ -68,7 +68,7 @@ Public Class EntryTests
     End Function
 
     <Fact>
-    Public Sub M1_EntersAnIncomeAndAnExpenseRow_RefusesADateOutsideTheYear()
+    Public Sub ShusiInput_EntersAnIncomeAndAnExpenseRow_RefusesADateOutsideTheYear()
         ' A user whose 権限 is 一般会計 sees that book alone, and its codes alone in the code picker.
         mdl_Auth = "一般会計"
         Exec("insert into 同一通帳管理 (項１, 項, 年度) values (?, ?, ?)", "2", "特別会計", 2024)
@@ -123,7 +123,7 @@ Public Class EntryTests
     End Sub
 
     <Fact>
-    Public Sub M1_AnExpenseOpenedForEditing_PrintsItsSettlementAndIsDeletedWithTheReasonIn処理履歴()
+    Public Sub ShusiInput_AnExpenseOpenedForEditing_PrintsItsSettlementAndIsDeletedWithTheReasonIn処理履歴()
         Ledger(7, 3, New Date(2024, 5, 12), "120101", "需用費", "消耗品費", "支出", "コピー用紙 Ａ４", "文具店", 5400)
         Dim zento As DataTable = Nothing
         Using s As New Screens()
@@ -151,7 +151,7 @@ Public Class EntryTests
     End Sub
 
     <Fact>
-    Public Sub M1_LeavingWithFlaggedRows_DrawsTheir調書_TitleWhereThePageSays_AndClearsTheFlags()
+    Public Sub ShusiInput_LeavingWithFlaggedRows_DrawsTheir調書_TitleWhereThePageSays_AndClearsTheFlags()
         Ledger(1, 1, New Date(2024, 5, 12), "120101", "需用費", "消耗品費", "支出", "コピー用紙", "文具店", 5400)
         Ledger(2, 2, New Date(2024, 5, 20), "120101", "需用費", "消耗品費", "支出", "トナー", "文具店", 1200)
         Exec("update 会計管理 set 支出調書 = 1")
@@ -184,7 +184,7 @@ Public Class EntryTests
     End Sub
 
     <Fact>
-    Public Sub M1_LeavingPrintsThe支出調書OfTheBooksM9LeftOn()
+    Public Sub ShusiInput_LeavingPrintsThe支出調書OfTheBooksChoshoSeeteiLeftOn()
         Exec("insert into 同一通帳管理 (項１, 項, 年度) values (?, ?, ?)", "2", "特別会計", 2024)
         Ledger(1, 1, New Date(2024, 5, 12), "120101", "需用費", "消耗品費", "支出", "コピー用紙", "文具店", 5400)
         Ledger(2, 1, New Date(2024, 5, 20), "220101", "備品費", "備品費", "支出", "譜面台", "楽器店", 8800)
@@ -219,7 +219,7 @@ Public Class EntryTests
     End Sub
 
     <Fact>
-    Public Sub M1_Checks_DateInTheYear_BoxRanges_CodeInTheMaster_AmountAnd摘要()
+    Public Sub ShusiInput_Checks_DateInTheYear_BoxRanges_CodeInTheMaster_AmountAnd摘要()
         ' The year runs from the start month's first day to the last day of the start month a year on.
         Assert.Equal({False, True, True, False},
                      {New Date(2024, 3, 31), New Date(2024, 4, 1), New Date(2025, 4, 30), New Date(2025, 5, 1)}.Select(Function(d) fnc年度内日付chk(d)))
@@ -246,7 +246,7 @@ Public Class EntryTests
     End Sub
 
     <Fact>
-    Public Sub M4_SearchesTheYearsExpenses_TotalsThem_HandsThemOn_AndEditsOne()
+    Public Sub ShusiSearch_SearchesTheYearsExpenses_TotalsThem_HandsThemOn_AndEditsOne()
         Ledger(1, 1, New Date(2024, 5, 10), "110101", "授業料", "授業料", "収入", "授業料 ５月分", "", 32280)
         Ledger(2, 1, New Date(2024, 5, 12), "120101", "需用費", "消耗品費", "支出", "コピー用紙", "文具店", 5400)
         Ledger(3, 2, New Date(2024, 5, 20), "120101", "需用費", "消耗品費", "支出", "トナー", "文具店", 1200)
@@ -301,7 +301,7 @@ Public Class EntryTests
     End Sub
 
     <Fact>
-    Public Sub M9_SavesThe調書ChoicesPerBookIn出力調書マスタ_AndShowsThemAgain()
+    Public Sub ChoshoSeetei_SavesThe調書ChoicesPerBookIn出力調書マスタ_AndShowsThemAgain()
         Exec("insert into 同一通帳管理 (項１, 項, 年度) values (?, ?, ?)", "2", "特別会計", 2024)
         Dim shown As String = Nothing
         Using s As New Screens()
