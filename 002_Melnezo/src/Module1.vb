@@ -89,7 +89,7 @@ Module Module1
         fnc文字数で作成 = ""
 
         Dim wkLen As Integer
-        wkLen = p文字列.Trim.Length
+        wkLen = p文字列.Length
 
         '--0詰 2013/02/08
         Dim EncFrom As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
@@ -114,7 +114,7 @@ Module Module1
         fnc文字数で作成そのまま = ""
 
         Dim wkLen As Integer
-        wkLen = p文字列.Trim.Length
+        wkLen = p文字列.Length
 
         '--0詰 2013/02/08
         Dim EncFrom As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
@@ -170,6 +170,7 @@ Module Module1
         Dim seting As New clsSettings
         Dim xs As New System.Xml.Serialization.XmlSerializer(GetType(clsSettings))
         Dim fs As New System.IO.FileStream(pFile, System.IO.FileMode.Open)
+        Try
 
 
         Dim settings1 As clsSettings = CType(xs.Deserialize(fs), clsSettings)
@@ -196,7 +197,9 @@ Module Module1
 
         pubBikouZ = fncNulRep(settings1.pBikouZ)
 
-        fs.Close()
+        Finally
+            fs.Close()
+        End Try
 
     End Sub
 
@@ -434,7 +437,15 @@ Module Module1
                     Catch ex As Exception
 
                         ' Any failure is shown in a message box and not rethrown. Rows inserted
-                        ' before the failure stay in place.
+                        ' for the target year are deleted so that a later run carries over again.
+                        Try
+                            cmd.CommandText = "delete from 会計科目マスタ where 年度=?"
+                            cmd.Parameters.AddWithValue("@年度", mdl_nendo + mdl_西暦開始年 + pNendoUpd)
+                            cmd.ExecuteNonQuery()
+                            cmd.CommandText = "delete from 同一通帳管理 where 年度=?"
+                            cmd.ExecuteNonQuery()
+                        Catch
+                        End Try
                         MessageBox.Show(ex.Message, "会計名マスタ作成にてエラー")
 
                     End Try
