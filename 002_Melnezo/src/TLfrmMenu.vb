@@ -24,6 +24,7 @@ Public Class TLfrmMenu
         ' ShowDialog blocks until the child form closes, so only one maintenance screen can be
         ' open at a time.
         pf.ShowDialog()
+        pf.Dispose()
         ' The menu comes back however the child was closed, whatever its dialog result.
         Me.Visible = True
 
