@@ -46,7 +46,7 @@ Public Class __frm会計M
         '新規
         If yn = (e.KeyCode = Keys.F8) Then Button8_Click(Me, Nothing)
         '登録
-        If yn = (e.KeyCode = Keys.F12) Then Button12_Click(Me, Nothing)
+        If yn = (e.KeyCode = Keys.F12) AndAlso Me.Validate() Then Button12_Click(Me, Nothing)
     End Sub
     Private Sub frmKokyakuM_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
     End Sub
@@ -350,13 +350,14 @@ Public Class __frm会計M
 
         Try
             If lbl処理.Text = "新規" Then
-                sqlStr = "insert into 会計科目マスタ values("
+                sqlStr = "insert into 会計科目マスタ (会計名コード,項,年度) values("
+                sqlStr &= "?,"
                 sqlStr &= "?,"
                 sqlStr &= "?)"
             Else
                 sqlStr = "update 会計科目マスタ set "
 
-                sqlStr &= "NAME=?"
+                sqlStr &= "項=?"
 
                 sqlStr &= " where 会計名コード=?"
 
@@ -369,8 +370,9 @@ Public Class __frm会計M
             If lbl処理.Text = "新規" Then
                 sqlCmd.Parameters.AddWithValue("@会計名コード", txtCD.Text)
                 sqlCmd.Parameters.AddWithValue("@項", txt担当者名.Text)
+                sqlCmd.Parameters.AddWithValue("@年度", mdl_nendo + mdl_西暦開始年)
             Else
-                sqlCmd.Parameters.AddWithValue("@NAME", txt担当者名.Text)
+                sqlCmd.Parameters.AddWithValue("@項", txt担当者名.Text)
                 sqlCmd.Parameters.AddWithValue("@会計名コード", txtCD.Text)
             End If
             sqlCmd.ExecuteNonQuery()
