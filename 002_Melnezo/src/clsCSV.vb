@@ -13,7 +13,7 @@ Public Class ClsCSV
                 Return arrRet
             End If
 
-            Dim parser = New Microsoft.VisualBasic.FileIO.TextFieldParser(
+            Using parser As New Microsoft.VisualBasic.FileIO.TextFieldParser(
                 path, System.Text.Encoding.GetEncoding(932))
 
             With parser
@@ -36,6 +36,7 @@ Public Class ClsCSV
             End With
 
             parser.Close()
+            End Using
 
         Catch ex As Exception
             Throw New Exception("ファイル読み込み処理でエラーが発生しました" & ex.Message)
@@ -52,9 +53,9 @@ Public Class ClsCSV
     End Function
 
     Private Function NeedEncloseDoubleQuotes(ByVal [field] As Object) As Boolean
-        ' A field is quoted when it holds a quote, comma or CR, or starts or ends with a space or
+        ' A field is quoted when it holds a quote, comma, CR or LF, or starts or ends with a space or
         ' tab.
-        Return [field].IndexOf("""") > -1 OrElse [field].IndexOf(",") > -1 OrElse [field].IndexOf(vbCr) > -1 OrElse [field].IndexOf(vbCrLf) > -1 OrElse [field].StartsWith(" ") OrElse [field].StartsWith(vbTab) OrElse [field].EndsWith(" ") OrElse [field].EndsWith(vbTab)
+        Return [field].IndexOf("""") > -1 OrElse [field].IndexOf(",") > -1 OrElse [field].IndexOf(vbCr) > -1 OrElse [field].IndexOf(vbLf) > -1 OrElse [field].IndexOf(vbCrLf) > -1 OrElse [field].StartsWith(" ") OrElse [field].StartsWith(vbTab) OrElse [field].EndsWith(" ") OrElse [field].EndsWith(vbTab)
     End Function
 
     Private Function EncloseDoubleQuotesIfNeed(ByVal [field] As String) As String
