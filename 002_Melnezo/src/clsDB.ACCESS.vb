@@ -79,13 +79,14 @@ Public Class clsDB
 
         Try
             ' The command builder needs a single-table SELECT with a primary key. Any failure is
-            ' shown in a message box and not rethrown, so the caller cannot tell the save failed.
+            ' shown in a message box and then rethrown to the caller.
             da.InsertCommand = cb.GetInsertCommand()
             da.UpdateCommand = cb.GetUpdateCommand()
             da.DeleteCommand = cb.GetDeleteCommand()
             da.Update(_table)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            Throw
         End Try
 
 
