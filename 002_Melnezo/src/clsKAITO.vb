@@ -11,7 +11,7 @@ Public Class clsKAITO
     ''' from the last block.
     ''' </summary>
     Private fcnt As Integer
-    Public Declare Function Unlha Lib "UNLHA32.DLL" (ByVal hWnd As Integer, ByVal szCmdLine As String, ByVal Lpstr As String, ByVal wsize As Long) As Integer
+    Public Declare Function Unlha Lib "UNLHA32.DLL" (ByVal hWnd As Integer, ByVal szCmdLine As String, ByVal Lpstr As String, ByVal wsize As Integer) As Integer
 
 
     ''' <summary>
@@ -21,7 +21,7 @@ Public Class clsKAITO
     Public Function ReadBynary(ByVal inFile As String, ByVal pathPC As String) As Integer
 
         Dim sr As New System.IO.FileStream(inFile, IO.FileMode.Open, IO.FileAccess.Read)
-        Dim sw As New System.IO.FileStream(pathPC & "\data\header1.txt", IO.FileMode.Create, IO.FileAccess.Write)
+        Dim sw As System.IO.FileStream = Nothing
         Dim byteI As Integer
         Dim cntI As Integer
         Dim VarS As String = ""
@@ -30,6 +30,8 @@ Public Class clsKAITO
 
         Dim strCommand As String = ""
 
+        Try
+        sw = New System.IO.FileStream(pathPC & "\data\header1.txt", IO.FileMode.Create, IO.FileAccess.Write)
         For i As Integer = 0 To CType(sr.Length, Integer) - 1
             cntI += 1
             If cntI <= headerLen Then
@@ -65,8 +67,10 @@ Public Class clsKAITO
             End If
         Next
 
-        sr.Close()
-        sw.Close()
+        Finally
+            sr.Close()
+            If sw IsNot Nothing Then sw.Close()
+        End Try
 
         For i As Integer = 1 To fcnt
             ' Str puts a leading space before positive numbers, hence Trim.
@@ -74,12 +78,12 @@ Public Class clsKAITO
             IO.Directory.CreateDirectory(path)
         Next
         For i As Integer = 1 To fcnt
-            ' Unlha gets "e <archive> <folder>\". Its return value is ignored, so a failed
+            ' Unlha gets e "<archive>" "<folder>\". Its return value is ignored, so a failed
             ' extraction goes unreported.
-            strCommand = pathPC & "\data\detail" & Str(i).Trim & ".lzh "
+            strCommand = """" & pathPC & "\data\detail" & Str(i).Trim & ".lzh"" "
             path = pathPC & "\data\wk\wk" & Str(i).Trim & "\"
             '書庫ファイルを解凍する
-            Unlha(0, "e " + strCommand + path, Nothing, 0)
+            Unlha(0, "e " + strCommand + """" + path + """", Nothing, 0)
         Next
 
         Return fcnt
