@@ -133,7 +133,7 @@ Public Class frmBankCSV
         If ret.result = False Then
             ' Swapping the table drops the rows added during the failed check, so Get_Table
             ' returns no partial import.
-            _dataTable_Input = _dataTable_default
+            _dataTable_Input = _dataTable_default.Clone
 
             MessageBox.Show(String.Join(vbCrLf, CType(ret.ErrList, IEnumerable(Of String))), "エラー",
                                 MessageBoxButtons.OK, MessageBoxIcon.Error)
