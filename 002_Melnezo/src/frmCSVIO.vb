@@ -118,6 +118,10 @@ Public Class frmCSVIO
         intNenndo = mdl_nendo
 
         '日付チェック（開始）
+        If Not IsNumeric(txt年sta.Text) OrElse Not IsNumeric(txt月end.Text) Then
+            MessageBox.Show("日付が正しくありません", "年月日エラー")
+            Exit Sub
+        End If
         wkY = CInt(txt年sta.Text) + mdl_西暦開始年
         ' The date is checked first so that CDate does not throw on a bad month.
         If Not IsDate(wkY & "/" & txt月sta.Text & "/01") Then
