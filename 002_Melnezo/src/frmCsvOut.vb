@@ -69,8 +69,8 @@ Public Class frmCsvOut
                                 End If
                                 sLine = ""
                                 For j = 0 To wDB.pTable.Columns.Count - 1
-                                    If sLine = "" Then
-                                        sLine = wDB.pTable.Rows(i)(j)
+                                    If j = 0 Then
+                                        sLine = fncMojiRep(wDB.pTable.Rows(i)(j).ToString(), ",", ".")
                                     Else
                                         ' Commas inside fields become periods rather than being
                                         ' quoted, so each line keeps one separator per column.
