@@ -18,6 +18,7 @@ Public Class frmCsvOutIn
         ' ShowDialog blocks, so this menu closes only after the chosen dialog is dismissed,
         ' whatever its result.
         pf.ShowDialog()
+        pf.Dispose()
         Me.Close()
     End Sub
 
