@@ -24,7 +24,9 @@ Public Class frmKaikeiMeiM
                 ' before saving.
                 If Button12.Enabled = True Then
                     Button12.Select()
-                    Call Button12_Click(Me, Nothing)
+                    If Me.ActiveControl Is Button12 Then
+                        Call Button12_Click(Me, Nothing)
+                    End If
                 End If
         End Select
     End Sub
@@ -508,17 +510,13 @@ Public Class frmKaikeiMeiM
 
         '入力された行のコードがある場合
         '最大行数分ループをして直前に入力された行のコードで重複をチェック
-        For i As Integer = 0 To DgvEx1.Rows.Count - 1
-            If DgvEx1.CurrentRow.Index <> i And DgvEx1.Rows(i).Cells("gコード").Value IsNot Nothing Then
-                ' This check is inside the loop, so it only fires when some other row has a code.
-                If DgvEx1.CurrentRow.Cells("g項").Value Is Nothing OrElse IsDBNull(DgvEx1.CurrentRow.Cells("g項").Value) Then
-                    StrKaikeiMeiCode = DgvEx1.CurrentRow.Cells("gコード").Value.ToString.Trim
-                    MessageBox.Show("会計名(項)を入力して下さい。 コード(" & StrKaikeiMeiCode & ")", "登録エラー")
-                    e.Cancel = True
-                    Exit Sub
-                End If
-            End If
-        Next
+        ' This check runs for the current row whether or not other rows have a code.
+        If DgvEx1.CurrentRow.Cells("g項").Value Is Nothing OrElse IsDBNull(DgvEx1.CurrentRow.Cells("g項").Value) Then
+            StrKaikeiMeiCode = Convert.ToString(DgvEx1.CurrentRow.Cells("gコード").Value).Trim
+            MessageBox.Show("会計名(項)を入力して下さい。 コード(" & StrKaikeiMeiCode & ")", "登録エラー")
+            e.Cancel = True
+            Exit Sub
+        End If
     End Sub
 
 End Class
