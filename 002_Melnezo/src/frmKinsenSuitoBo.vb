@@ -352,7 +352,7 @@ Public Class frmKinsenSuitoBo
                         Page = 1
                         For i = 0 To .Rows.Count - 1
                             Line = Line + 1
-                            If Line = Maxline Then
+                            If Line > Maxline Then
                                 Line = 1
                                 Page = Page + 1
                             End If
