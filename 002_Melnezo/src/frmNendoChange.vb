@@ -55,7 +55,7 @@ Public Class frmNendoChange
         Dim wStartMonth As Integer = 3
 
         If mdl_startMonth = 1 Then
-            wStartMonth = 12
+            wStartMonth = 0
         Else
             wStartMonth = mdl_startMonth - 1
         End If
