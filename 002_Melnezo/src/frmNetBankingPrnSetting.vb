@@ -53,10 +53,11 @@ Public Class frmNetBankingPrnSetting
             printer.PrintDialog.UseEXDialog = False
 
             ' プレビューを表示する。
-            Dim fm As FmPrintPreview = New FmPrintPreview(printer)
-            fm.StartUpZoomFit = True
+            Using fm As FmPrintPreview = New FmPrintPreview(printer)
+                fm.StartUpZoomFit = True
 
-            fm.ShowDialog()
+                fm.ShowDialog()
+            End Using
 
         Catch ex As Exception
 
