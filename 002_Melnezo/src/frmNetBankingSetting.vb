@@ -119,6 +119,7 @@ Public Class frmNetBankingSetting
             ' returns.
             Me.Hide()
             frmNetBankingCreateData.ShowDialog()
+            frmNetBankingCreateData.Dispose()
 
             Me.Close()
         Catch ex As Exception
@@ -185,8 +186,8 @@ Public Class frmNetBankingSetting
             _kaikeiTbl = subKaikeiDiplay(whereName)
             Dim errCnt As Integer = 0
             Dim csEList As New List(Of String)
-            ' Only rows actually returned are checked. A 項 with no row in 同一通帳管理 is not reported
-            ' here.
+            ' Rows actually returned are checked, and a 項 with no row in 同一通帳管理 is also
+            ' reported here.
             For i As Integer = 0 To _kaikeiTbl.Rows.Count - 1
                 If String.IsNullOrEmpty(_kaikeiTbl.Rows(i)("itakuCD").ToString) OrElse
                     String.IsNullOrEmpty(_kaikeiTbl.Rows(i)("bankCD").ToString) OrElse
@@ -198,6 +199,12 @@ Public Class frmNetBankingSetting
                     String.IsNullOrEmpty(_kaikeiTbl.Rows(i)("irainin").ToString) Then
                     errCnt += 1
                     csEList.Add(_kaikeiTbl.Rows(i)("項").ToString)
+                End If
+            Next
+            For Each kouStr As String In _kaikeiList
+                If Not (From x In _kaikeiTbl Where x("項").ToString = kouStr).Any Then
+                    errCnt += 1
+                    csEList.Add(kouStr)
                 End If
             Next
             If errCnt > 0 Then
