@@ -47,8 +47,8 @@ Public Class frmPrnChosho
         ' clause. An empty or missing view leaves the list empty, and selection then falls back to
         ' the print flag.
         If wSeqDV IsNot Nothing Then
-            If wSeqDV.Table.Rows.Count > 0 Then
-                For i As Integer = 0 To wSeqDV.Table.Rows.Count - 1
+            If wSeqDV.Count > 0 Then
+                For i As Integer = 0 To wSeqDV.Count - 1
                     If wWhereSeq <> "" Then wWhereSeq &= ","
                     wWhereSeq &= wSeqDV(i).Row.Item("SEQ")
                 Next
@@ -464,7 +464,7 @@ Public Class frmPrnChosho
             ' slots, so the master may have at most eight columns. Unfilled slots stay empty
             ' strings.
             For val1 As Integer = 0 To wdb.pTable.Columns.Count - 2
-                reiji(val1) = wdb.pTable.Rows(0).Item(val1 + 1)
+                reiji(val1) = wdb.pTable.Rows(0).Item(val1 + 1).ToString
             Next
 
             ' The addressee is keyed by the first character of 会計名コード. When no master row matches,
@@ -1094,6 +1094,20 @@ Public Class frmPrnChosho
 
             End If
         Next
+
+        myPen.Dispose()
+        myGreenPen.Dispose()
+        myGrayPen.Dispose()
+        redPen.Dispose()
+        prFont21.Dispose()
+        prFont22.Dispose()
+        prFont24.Dispose()
+        prFont25.Dispose()
+        prFont23.Dispose()
+        prFont9.Dispose()
+        prFont91.Dispose()
+        myFont1.Dispose()
+        prFont2.Dispose()
 
         g.Dispose()
 
