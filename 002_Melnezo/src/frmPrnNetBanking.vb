@@ -69,6 +69,7 @@ Public Class frmPrnNetBanking
         Catch ex As Exception
             MessageBox.Show("エラーが発生しました。" & Environment.NewLine & ex.Message,
             "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            wTable = New DataTable
 
         End Try
     End Sub
@@ -179,9 +180,10 @@ Public Class frmPrnNetBanking
 
             Dim printer = New jp.co.systembase.report.renderer.gdi.Printer(pages)
             printer.PrintDialog.UseEXDialog = False
-            Dim preview = New jp.co.systembase.report.renderer.gdi.FmPrintPreview(printer)
-            preview.StartUpZoomFit = True
-            preview.ShowDialog()
+            Using preview = New jp.co.systembase.report.renderer.gdi.FmPrintPreview(printer)
+                preview.StartUpZoomFit = True
+                preview.ShowDialog()
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, "印刷処理でエラー")
         End Try
