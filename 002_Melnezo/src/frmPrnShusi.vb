@@ -43,6 +43,7 @@ Public Class frmPrnShusi
             f = New jp.co.systembase.report.renderer.gdi.FmPrintPreview(p)
             f.StartUpZoomFit = True
             f.ShowDialog()
+            f.Dispose()
 
         Catch ex As Exception
             ' Only the message is shown; no pages are printed.
