@@ -773,6 +773,15 @@ Public Class frmPrnTukibetuSishutu
         '項目の縦線群（右端）
         g.DrawLine(penBlack, 280 + mdl_Yohaku, sya, 280 + mdl_Yohaku, sya + syn_page * (iz + 1))
 
+        penBlack.Dispose()
+        penBLACK2.Dispose()
+        penWHITE.Dispose()
+        fontBASE2.Dispose()
+        fontBASE.Dispose()
+        fontTitl.Dispose()
+        fontMida.Dispose()
+        hb.Dispose()
+
         g.Dispose()
     End Sub
 
