@@ -123,11 +123,11 @@ Public Class frmSelectBank
         End Try
     End Sub
     ''' <summary>
-    ''' Kubun 1 gets the bank columns; any other value gets the branch columns. Each call adds three
+    ''' Kubun 2 gets the branch columns; any other value gets the bank columns. Each call adds three
     ''' more columns, so it runs once per load.
     ''' </summary>
     Private Sub DG_Style()
-        If _kubun = 1 Then
+        If _kubun <> 2 Then
             Dim column1 As New DataGridViewTextBoxColumn
             Dim column2 As New DataGridViewTextBoxColumn
             Dim column3 As New DataGridViewTextBoxColumn
@@ -202,9 +202,9 @@ Public Class frmSelectBank
             ' The BindingSource wraps a DataTable, so Current is a DataRowView.
             Dim selRow As DataRow = CType(_bindingsorce.Current, DataRowView).Row
             _returnData = New clsBankData
-            ' Only one group of fields is filled. Bank fields for Kubun 1, branch fields
+            ' Only one group of fields is filled. Branch fields for Kubun 2, bank fields
             ' otherwise.
-            If _kubun = 1 Then
+            If _kubun <> 2 Then
                 'bankマスタを選択
                 _returnData.BankCD = selRow("bankCD").ToString
                 _returnData.BankName = selRow("bankName").ToString
