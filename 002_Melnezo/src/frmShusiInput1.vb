@@ -8,10 +8,10 @@ Public Class frmShusiInput1
     Dim wdb As clsDB
     Dim wCodeInt As Integer
     ''' <summary>
-    ''' Held as Integer, so prCodeS converts on every get and set. A code that is not a whole number
-    ''' fails that conversion.
+    ''' Held as String, so prCodeS returns the code as it was read from the grid, leading zeros and
+    ''' any non-digit characters included.
     ''' </summary>
-    Dim wCodeStr As Integer
+    Dim wCodeStr As String
     Dim wName As String
 
     Dim wType As Integer = 0
