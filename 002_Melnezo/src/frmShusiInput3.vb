@@ -177,7 +177,7 @@ Public Class frmShusiInput3
             txt月.Text = wTable.Rows(0).Item("月")
             txt日.Text = wTable.Rows(0).Item("日")
             txtコード.Text = wTable.Rows(0).Item("会計名コード")
-            txt_Validating(txtコード, Nothing)
+            txt_Validating(txtコード, New System.ComponentModel.CancelEventArgs)
             txt摘要.Text = wTable.Rows(0).Item("摘要")
             ' DBNull.ToString gives an empty string, so a NULL 摘要2 also becomes "".
             If wTable.Rows(0).Item("摘要2").ToString.Length = 0 Then
@@ -499,8 +499,10 @@ Public Class frmShusiInput3
                 Exit Sub
             End If
 
-            ' Focus moves before saving, so Validating of the current box runs first.
+            ' Focus moves before saving, so Validating of the current box runs first. When it refuses,
+            ' focus stays in that box and nothing is saved.
             txt年.Select()
+            If Me.ActiveControl IsNot txt年 Then Exit Sub
 
             Using con As New System.Data.OleDb.OleDbConnection
                 Using icmd As New System.Data.OleDb.OleDbCommand
