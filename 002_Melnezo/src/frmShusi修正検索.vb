@@ -171,8 +171,8 @@ Public Class frmShusi修正検索
         Else
             w金額予 = ""
         End If
-        ' The blank item at index 0 also passes this test, so leaving it selected adds 収支=''.
-        If chk収支.Checked And cmb収支.SelectedIndex >= 0 Then
+        ' The blank item at index 0 does not pass this test, so leaving it selected adds no filter.
+        If chk収支.Checked And cmb収支.SelectedIndex > 0 Then
             ' The text comes only from the fixed DropDownList items, so it is not escaped like the
             ' free-text fields.
             w収支 = "収支='" + cmb収支.Text + "'"
