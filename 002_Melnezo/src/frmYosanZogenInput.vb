@@ -151,7 +151,7 @@ Public Class frmYosanZogenInput
             txtコード.Text = wTable.Rows(0).Item("会計名コード")
             ' This runs the same lookup as leaving the box, filling 項, 目, 節 and 収支 from the
             ' master.
-            txt_Validating(txtコード, Nothing)
+            txt_Validating(txtコード, New System.ComponentModel.CancelEventArgs)
 
             txt摘要.Text = wTable.Rows(0).Item("摘要")
             txt予算額.Text = wTable.Rows(0).Item("予算額")
