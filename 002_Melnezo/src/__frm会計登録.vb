@@ -48,14 +48,19 @@ Partial Public Class __frm会計登録
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
 
+        If Not IsNumeric(txtCD.Text) Then
+            MessageBox.Show("コードを数値で入力してください。")
+            Me.ActiveControl = txtCD
+            Return
+        End If
+
         Using con As New OleDbConnection(pubConnStr)
             Using cmm As New OleDbCommand()
                 cmm.Connection = con
                 con.Open()
 
                 If lbl処理.Text = "登　録" Then
-                    ' Values follow the table's column order. CInt rejects empty or non-numeric
-                    ' text before any write; "007" gives path \kaikei_7.mdb.
+                    ' Values follow the table's column order; "007" gives path \kaikei_7.mdb.
                     sqlStr = "insert into 会計名 values("
                     sqlStr += CInt(txtCD.Text) & ","
                     sqlStr += "?,'"
