@@ -85,6 +85,7 @@ Public Class frmMainMenu
     Private Sub subFormOpn(pf As System.Windows.Forms.Form)
         Me.Visible = False
         pf.ShowDialog()
+        pf.Dispose()
         Me.Visible = True
     End Sub
 
