@@ -301,6 +301,8 @@ Public Class BudgetTests
                                            Handler(k, "Button8_Click")
                                            ' 40 characters: the income remark holds 36 bytes.
                                            Type(k.DgvEx1, 0, "備考", "abcdefghijklmnopqrstuvwxyz0123456789ABCD")
+                                           ' One that begins with a space is cut whole, then trimmed.
+                                           Type(k.DgvEx1, 1, "備考", "　繰越金")
                                            Handler(k, "Button12_Click")
                                        End If
                                    End Sub)
@@ -308,7 +310,7 @@ Public Class BudgetTests
             Assert.Equal({"前年の備考をコピーしますか？"}, boxes.Messages)
         End Using
         Assert.Equal("一般会計 2 3", grids)
-        Assert.Equal({"100001|会費|諸収入|abcdefghijklmnopqrstuvwxyz0123456789|1", "100002|雑収入|諸収入||1",
+        Assert.Equal({"100001|会費|諸収入|abcdefghijklmnopqrstuvwxyz0123456789|1", "100002|雑収入|諸収入|繰越金|1",
                       "150001|消耗品費|需用費|昨年の備考|2", "150002|印刷費|需用費||2", "150003|通信費|役務費||2"},
                      Rows("select 会計名コード,会計名,目,備考,収支 from wk決算書備考 where 西暦年=2024 order by 収支,会計名コード"))
     End Sub

@@ -114,6 +114,26 @@ Public Class EntryTests
                      Rows("select SEQ, 処理名, 内容 from 処理履歴 order by SEQ"))
     End Sub
 
+    <Fact>
+    Public Sub ShusiInput_F12WithACodeMissingFromTheMasterSavesNothing()
+        ' F12 moves focus off the code box: its Validating refuses the code, and the save stops there.
+        Using s As New Screens()
+            s.Work(GetType(frmShusiInput1)) = Sub(f) Handler(f, "Button1_Click")
+            s.Work(GetType(frmShusiInput3)) =
+                Sub(f)
+                    Dim e = CType(f, frmShusiInput3)
+                    Type(e, "6", "5", "10", "110101", "授業料", "", "1000")
+                    e.ActiveControl = e.txtコード
+                    e.txtコード.Text = "999999"
+                    Handler(e, "Button12_Click")
+                    Handler(e, "Button1_Click")
+                End Sub
+            sub収支入力()
+            Assert.Equal({"コードが会計科目マスタに設定されていません"}, s.Messages)
+        End Using
+        Assert.Empty(Rows("select SEQ from 会計管理"))
+    End Sub
+
     ''' <summary>A 会計管理 row as frmShusiInput3 saves it, for fiscal year 西暦年度 (令和 era).</summary>
     Private Shared Sub Ledger(seq As Integer, denban As Integer, day As Date, code As String, moku As String, setsu As String, kind As String, tekiyo As String, payee As String, amount As Decimal, Optional year As Integer = 2024)
         Exec("insert into 会計管理 (年度, 年月日, 会計名コード, 支出調書, 摘要, 支払先, 収入額, 支出額, SEQ, 収支, 項, 目, 節, 年, 月, 日, 元号, 伝番, 西暦年度, 摘要2) " &

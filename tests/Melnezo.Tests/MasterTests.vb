@@ -177,6 +177,18 @@ Public Class MasterTests
         Assert.Equal({"一般会計Ａ"}, Rows("select 項 from 会計科目マスタ"))
     End Sub
 
+    <Fact>
+    Public Sub KaikeiMeiM_RefusesTheOnlyRowWithoutAName()
+        Start()
+        Dim f = Open(Of frmKaikeiMeiM)()
+        Using d As New Dialogs()
+            Type(f.DgvEx1, 0, "gコード", "1")
+            Press(f, Keys.F12)
+            Assert.Equal({"会計名(項)を入力して下さい。 コード(1)"}, d.Messages)
+        End Using
+        Assert.Empty(Rows("select 項１ from 同一通帳管理"))
+    End Sub
+
     ''' <summary>
     ''' 銀行・支店名登録: 銀行マスタ rows are saved with F12 (a non-numeric code refused); the CSV written by CSV管理 reads
     ''' back through csv_read, and an edited copy merges into the grid (one updated, one new) and is saved.

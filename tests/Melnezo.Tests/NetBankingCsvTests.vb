@@ -264,14 +264,14 @@ Public Class NetBankingCsvTests
                           Return boxes.Messages
                       End Using
                   End Function
-        For Each months In {("4", "13"), ("4", "6")}
+        For Each months In {("4", "13"), ("4", ""), ("4", "6")}
             Dim messages = run(Sub(c)
                                    c.Rdo04Sishutu.Checked = True
                                    c.txt年sta.Text = "6"
                                    c.txt月sta.Text = months.Item1
                                    c.txt月end.Text = months.Item2
                                End Sub)
-            Assert.Equal(If(months.Item2 = "13", "日付が正しくありません",
+            Assert.Equal(If(months.Item2 <> "6", "日付が正しくありません",
                             "CSVデータを出力しました。" & vbCrLf & vbCrLf & "収支区分： 支出" & vbCrLf & "「会計管理MstrIO.csv」　2件" & vbCrLf & "「会計管理IO.csv」　　　2件"), messages.Single())
         Next
         Assert.Equal({"会計管理IO.csv", "会計管理MstrIO.csv"}, Directory.GetFiles(m_Folder).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(n) n))

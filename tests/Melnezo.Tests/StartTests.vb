@@ -97,6 +97,24 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub YearSwitchWithAJanuaryStartTakesTheNextCalendarYear()
+        ' With the year starting in January the fiscal year is the calendar year, and the next one may be chosen.
+        Exec("insert into 管理 values (2, 1, 0, 0)")
+        Dim menu As New frmMainMenu
+        menu.Show()
+        Using boxes As New Dialogs(Sub(f)
+                                       Dim change = DirectCast(f, frmNendoChange)
+                                       change.txt年度.Text = CStr(mdl_nendo + 1)
+                                       Handler(change, "Button1_Click")
+                                       change.Close()
+                                   End Sub)
+            Handler(menu, "Button17_Click")
+        End Using
+        menu.Close()
+        Assert.Equal(Today.Year + 1, mdl_nendo + mdl_西暦開始年)
+    End Sub
+
+    <Fact>
     Public Sub BackupCopiesTheDatabaseAndCompactionKeepsItReadable()
         Dim menu As New frmMainMenu
         menu.subInit(Today)
