@@ -299,6 +299,7 @@ Public Class frmPrnKaikeiM
             Dim fmv As New renderer.gdi.FmPrintPreview(prtr)
             fmv.StartUpZoomFit = True
             fmv.ShowDialog()
+            fmv.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "印刷処理でエラー")
