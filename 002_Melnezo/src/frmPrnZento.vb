@@ -73,6 +73,7 @@ Public Class frmPrnZento
             Dim prvFrm As New jp.co.systembase.report.renderer.gdi.FmPrintPreview(printer)
             prvFrm.StartUpZoomFit = True
             prvFrm.ShowDialog()
+            prvFrm.Dispose()
 
 
             '基本情報を更新する処理
