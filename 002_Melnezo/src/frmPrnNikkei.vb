@@ -989,6 +989,16 @@ Public Class frmPrnNikkei
 
         End If
 
+        pn1.Dispose()
+        pn2.Dispose()
+        fon上.Dispose()
+        fon日時.Dispose()
+        fon注.Dispose()
+        fon表題.Dispose()
+        font日計表.Dispose()
+        hb.Dispose()
+        hb2.Dispose()
+
         g.Dispose()
 
     End Sub
