@@ -286,8 +286,8 @@ Public Class frmKessanBiko
                 ' The 項 match is already applied in DvBikoZ. A row is matched by 目, 会計名 and 収支.
                 ' Only matched rows are overwritten, even by an empty remark, and the first match
                 ' wins.
-                findstr += " and 目='" & Replace(DgvEx1.Item(0, i).Value.ToString, "'", "''")
-                findstr += "' and 会計名='" + Replace(DgvEx1.Item(1, i).Value.ToString, "'", "''") + "' and 収支=1"
+                findstr += " and 目=" & fncSqlEescape(DgvEx1.Item(0, i).Value.ToString)
+                findstr += " and 会計名=" + fncSqlEescape(DgvEx1.Item(1, i).Value.ToString) + " and 収支=1"
                 DvBikoZ.RowFilter = findstr
                 If DvBikoZ.Count > 0 Then
                     ' Setting Value in code does not raise CellValidated, so copied text is not
@@ -299,8 +299,8 @@ Public Class frmKessanBiko
 
             For i As Integer = 0 To DgvEx2.Rows.Count - 1
                 findstr = "西暦年=" & mdl_nendo + mdl_西暦開始年 - 1
-                findstr += " and 目='" & Replace(DgvEx2.Item(0, i).Value.ToString, "'", "''")
-                findstr += "' and 会計名='" + Replace(DgvEx2.Item(1, i).Value.ToString, "'", "''") + "' and 収支=2"
+                findstr += " and 目=" & fncSqlEescape(DgvEx2.Item(0, i).Value.ToString)
+                findstr += " and 会計名=" + fncSqlEescape(DgvEx2.Item(1, i).Value.ToString) + " and 収支=2"
                 DvBikoZ.RowFilter = findstr
                 If DvBikoZ.Count > 0 Then
                     DgvEx2.Item(2, i).Value = DvBikoZ(0).Item("備考").ToString

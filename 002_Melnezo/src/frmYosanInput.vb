@@ -260,8 +260,8 @@ Public Class frmYosanInput
         If MessageBox.Show("前年の備考をコピーしますか？", "確認", MessageBoxButtons.YesNo) = vbYes Then
             For i As Int32 = 0 To DgvEx1.Rows.Count - 1
                 wFilter = "西暦年度=" & (mdl_nendo + mdl_西暦開始年 - 1)
-                wFilter += " and 節='" & Replace(DgvEx1.Item(1, i).Value & "", "'", "''")
-                wFilter += "' and 会計名コード='" & DgvEx1.Item(0, i).Value.ToString & "'"
+                wFilter += " and 節=" & fncSqlEescape(DgvEx1.Item(1, i).Value & "")
+                wFilter += " and 会計名コード='" & DgvEx1.Item(0, i).Value.ToString & "'"
                 DvBikoZ.RowFilter = wFilter
                 If DvBikoZ.Count > 0 Then
                     DgvEx1.Item(5, i).Value = DvBikoZ.Item(0).Item("支払先").ToString
