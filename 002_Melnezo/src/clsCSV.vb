@@ -35,7 +35,6 @@ Public Class ClsCSV
 
             End With
 
-            parser.Close()
             End Using
 
         Catch ex As Exception
