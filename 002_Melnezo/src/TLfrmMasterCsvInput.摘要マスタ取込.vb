@@ -47,7 +47,7 @@ Partial Public Class TLfrmMasterCsvInput
         Dim wVALUE8 As Integer
         Dim wVALUE9 As Integer
         Dim wVALUE10 As Integer
-        Dim wVALUE11 As Integer
+        Dim wVALUE11 As String = ""
 
         Try
 
@@ -61,11 +61,7 @@ Partial Public Class TLfrmMasterCsvInput
             wCN.ConnectionString = mdl_conn
             wCN.Open()
             wBuf_STR = ""
-            ' The master is emptied here and refilled only from this file's distinct summaries, so
-            ' entries absent from the file are gone after the import.
-            wBuf_STR += "DELETE * FROM 摘要マスタ"
             Dim wCMD As New OleDbCommand(wBuf_STR, wCN)
-            wCMD.ExecuteNonQuery()
             wCMD.CommandText = "DELETE FROM CSV_Import_WKTable"
             wCMD.ExecuteNonQuery()
 
@@ -462,6 +458,12 @@ Partial Public Class TLfrmMasterCsvInput
 
             Loop
 
+            ' The master is emptied only now that every line stands in the work table, so a line that
+            ' fails to parse leaves the old entries. It is refilled only from this file's distinct
+            ' summaries, so entries absent from the file are gone after the import.
+            wCMD.CommandText = "DELETE * FROM 摘要マスタ"
+            wCMD.ExecuteNonQuery()
+
             ' Codes restart at 1 here, so after the rebuild 摘要コード 1 is the summary with the latest
             ' date.
             ix = 0
@@ -541,6 +543,7 @@ Partial Public Class TLfrmMasterCsvInput
 
 
             Dim wCMD As New OleDbCommand
+            wCMD.Connection = wCN
             strSQL = "DROP TABLE " & wTable
             wCMD.CommandText = strSQL
             wCMD.ExecuteNonQuery()

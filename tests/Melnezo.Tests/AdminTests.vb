@@ -111,8 +111,8 @@ Public Class AdminTests
         Dim dir = Path.Combine(Path.GetTempPath(), "AdminTests_csv")
         Directory.CreateDirectory(dir)
         Dim sjis = Text.Encoding.GetEncoding("shift_jis")
-        ' 摘要 from field 17, latest date first; a line may have no date
-        Dim kakn = Function(d As String, t As String) String.Join(",", Enumerable.Range(0, 30).Select(Function(i) If(i = 4, d, If(i = 17, t, If(i = 0, "31", "0")))))
+        ' 摘要 from field 17, latest date first; a line may have no date; the 30th field is empty
+        Dim kakn = Function(d As String, t As String) String.Join(",", Enumerable.Range(0, 30).Select(Function(i) If(i = 4, d, If(i = 17, t, If(i = 0, "31", If(i = 29, "", "0"))))))
         File.WriteAllLines(Path.Combine(dir, "Kakn500.csv"), {"年度", kakn("20190401", "文房具"), kakn("20190501", "印刷代"), kakn("", "文房具")}, sjis)
         ' 決裁者: 69 fields; a quoted name keeps its comma
         File.WriteAllLines(Path.Combine(dir, "Komok500.csv"), {"校長," & """山田,太郎""," & String.Join(",", Enumerable.Repeat("教頭", 67))}, sjis)
@@ -133,6 +133,13 @@ Public Class AdminTests
                                         c.TxFileName3.Text = "none.csv"
                                         Handler(c, "Button12_Click")
                                         missing = c.TxFileCpyMsg3.Text
+                                        ' a line that does not parse stops the import and leaves the master as it was
+                                        c.TxFileName3.Text = "Kakn500.csv"
+                                        File.AppendAllLines(Path.Combine(dir, "Kakn500.csv"), {"31,x"}, sjis)
+                                        Try
+                                            Handler(c, "Button12_Click")
+                                        Catch ex As FormatException
+                                        End Try
                                     End Sub)
         Assert.Equal("年度を入力してください", msgs(0))
         Assert.Equal({"印刷代", "文房具"}, Sql("select 摘要 from 摘要マスタ order by 摘要コード").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
