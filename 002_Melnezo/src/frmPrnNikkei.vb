@@ -154,7 +154,7 @@ Public Class frmPrnNikkei
                 wkZandakaArray = New ArrayList
                 wkZan = New wkZandaka
                 ' Five fixed shared-bankbook groups come first, then one entry for each 項 managed
-                ' on its own ('しない').
+                ' on its own ('しない', or not listed in 同一通帳管理 at all).
                 wkZan.wk項 = "同一通帳１"
                 wkZan.wk残高 = 0
                 wkZandakaArray.Add(wkZan)
@@ -186,6 +186,19 @@ Public Class frmPrnNikkei
                     wkZan.wk残高 = 0
                     wkZandakaArray.Add(wkZan)
                 Next
+                '同一通帳管理にない項目も単独で加算
+                Using cmK As New OleDbCommand("select distinct 項 from 会計管理 where 西暦年度=? and 項 not in (select 項 from 同一通帳管理 where 年度=?)", cn)
+                    cmK.Parameters.AddWithValue("@西暦年度", mdl_nendo + mdl_西暦開始年)
+                    cmK.Parameters.AddWithValue("@年度", mdl_nendo + mdl_西暦開始年)
+                    Dim drK As OleDbDataReader = cmK.ExecuteReader()
+                    Do While drK.Read()
+                        wkZan = New wkZandaka
+                        wkZan.wk項 = drK("項")
+                        wkZan.wk残高 = 0
+                        wkZandakaArray.Add(wkZan)
+                    Loop
+                    drK.Close()
+                End Using
                 For ii = 0 To wkZandakaArray.Count - 1
                     w項 = ""
                     wkZan = CType(wkZandakaArray(ii), wkZandaka)

@@ -211,6 +211,11 @@ Public Class BudgetTests
                                            Handler(p, "Button1_Click")
                                            p.txt月.Text = "5" : p.txt日.Text = "2"
                                            Handler(p, "Button1_Click")
+                                           ' 再計算する, with a book that 同一通帳管理 does not list: it stands alone
+                                           Exec("insert into 会計科目マスタ values(4,'450001','','後援会','雑費','雑費','支出','','','4',2024)")
+                                           Entry(55, #5/2/2024#, "450001", "支出", 1000, "花代", "花屋")
+                                           p.chk登録順印刷.Checked = True
+                                           Handler(p, "Button1_Click")
                                            p.Close()
                                        Else
                                            Dim doc = DirectCast(f, PrintPreviewDialog).Document
@@ -230,9 +235,12 @@ Public Class BudgetTests
             Handler(m_Menu, "Button6_Click")
             Assert.Equal({"年度が間違っています。"}, boxes.Messages)
         End Using
-        ' 50 income lines, their subtotal and the day's total fill two pages; the balance runs on from the day before.
+        ' 50 income lines, their subtotal and the day's total fill two pages; the balance runs on from the day before;
+        ' 再計算する gives the same balances.
         Assert.Equal({"2 一般会計 100 55,000,5,000,5,000",
-                      "1 一般会計 12,000 43,000,12,000,旅行会計 3,000 -3,000,3,000,PTA会計 2,000 -5,000,2,000,17,000"},
+                      "1 一般会計 12,000 43,000,12,000,旅行会計 3,000 -3,000,3,000,PTA会計 2,000 -5,000,2,000,17,000",
+                      "2 一般会計 100 55,000,5,000,5,000",
+                      "1 後援会 1,000 -1,000,1,000,一般会計 12,000 43,000,12,000,旅行会計 3,000 -3,000,3,000,PTA会計 2,000 -5,000,2,000,18,000"},
                      printed)
     End Sub
 
