@@ -318,6 +318,9 @@ Public Class frmKaikeiM
                 mdl_connection = New OleDbConnection
                 mdl_connection.ConnectionString = mdl_conn
                 mdl_connection.Open()
+                ' The year's rows are deleted and written again in one transaction, so a failed write
+                ' leaves them as they were.
+                Dim wTran As OleDbTransaction = mdl_connection.BeginTransaction()
 
                 '会計マスタ登録(ここから)
                 Dim wTable3 As DataTable
@@ -327,6 +330,7 @@ Public Class frmKaikeiM
                 sqlstr = "delete from 会計科目マスタ"
                 sqlstr &= " where 年度=" & nendo
                 mdl_cmd = mdl_connection.CreateCommand()
+                mdl_cmd.Transaction = wTran
                 mdl_cmd.CommandText = sqlstr
                 mdl_cmd.ExecuteNonQuery()
                 Dim i As Integer
@@ -346,6 +350,7 @@ Public Class frmKaikeiM
                         sqlstr &= nendo & ")"
                         Try
                             mdl_cmd = mdl_connection.CreateCommand()
+                            mdl_cmd.Transaction = wTran
                             mdl_cmd.CommandText = sqlstr
                             mdl_cmd.ExecuteNonQuery()
 
@@ -359,11 +364,13 @@ Public Class frmKaikeiM
                             mdl_cmd.ExecuteNonQuery()
 
                         Catch ex As Exception
-
+                            Throw
                         End Try
 
                     End If
                 Next
+                wTran.Commit()
+                mdl_cmd.Transaction = Nothing
                 '会計マスタ登録(ここまで)
 
                 '(同一通帳管理)データの作成(ここから)

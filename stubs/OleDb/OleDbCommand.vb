@@ -9,6 +9,7 @@ Namespace Global.System.Data.OleDb
 
         Public Property CommandText As String = ""
         Public Property Connection As OleDbConnection
+        Public Property Transaction As OleDbTransaction
         Public ReadOnly Property Parameters As New OleDbParameterCollection
         ' Set for the commands OleDbCommandBuilder makes: they are SQLite's own and run as they are.
         Friend Built As SqliteCommand
@@ -29,7 +30,9 @@ Namespace Global.System.Data.OleDb
         Friend Function ToSqlite() As SqliteCommand
             If Built IsNot Nothing Then Return Built
             If Connection Is Nothing Then Throw New InvalidOperationException("Connection property has not been initialized.")
+            If Transaction IsNot Connection.Pending Then Throw New InvalidOperationException("The command's Transaction is not the connection's pending transaction.")
             Dim cmd As New SqliteCommand(JetSql.Translate(CommandText), Connection.Inner)
+            If Transaction IsNot Nothing Then cmd.Transaction = Transaction.Inner
             For Each p As OleDbParameter In Parameters
                 cmd.Parameters.Add(New SqliteParameter With {.Value = JetSql.ToDb(p.Value)})
             Next

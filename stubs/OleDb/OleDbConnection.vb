@@ -57,8 +57,19 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         Public Sub Close()
+            ' Jet rolls back a transaction left pending when its connection closes.
+            If Pending IsNot Nothing Then Pending.Rollback()
             If Inner IsNot Nothing Then Inner.Close()
         End Sub
+
+        ' The transaction BeginTransaction started, until it commits or rolls back. Meanwhile every
+        ' command on this connection must carry it, as Jet requires.
+        Friend Pending As OleDbTransaction
+
+        Public Function BeginTransaction() As OleDbTransaction
+            Pending = New OleDbTransaction(Me, Inner.BeginTransaction())
+            Return Pending
+        End Function
 
         Public Function CreateCommand() As OleDbCommand
             Return New OleDbCommand("", Me)
@@ -69,7 +80,34 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
+            If Pending IsNot Nothing Then Pending.Rollback()
             If Inner IsNot Nothing Then Inner.Dispose()
+        End Sub
+    End Class
+
+    Public Class OleDbTransaction
+        Implements IDisposable
+
+        Private ReadOnly _conn As OleDbConnection
+        Friend ReadOnly Inner As SqliteTransaction
+
+        Friend Sub New(conn As OleDbConnection, inner As SqliteTransaction)
+            _conn = conn
+            Me.Inner = inner
+        End Sub
+
+        Public Sub Commit()
+            Inner.Commit()
+            _conn.Pending = Nothing
+        End Sub
+
+        Public Sub Rollback()
+            Inner.Rollback()
+            _conn.Pending = Nothing
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            If _conn.Pending Is Me Then Rollback()
         End Sub
     End Class
 
