@@ -140,6 +140,9 @@ Public Class frmChoshoSeetei
                 cn.Open()
                 Using cm As OleDbCommand = New OleDbCommand
                     cm.Connection = cn
+                    ' Each row is deleted and inserted again; one transaction keeps a failed insert from
+                    ' losing its row.
+                    cm.Transaction = cn.BeginTransaction()
                     For i As Integer = 0 To DgvEx1.Rows.Count - 1
                         'No1:削除処理
                         sqlstr = "delete from 出力調書マスタ where 項１=?"
@@ -177,6 +180,7 @@ Public Class frmChoshoSeetei
                         cm.Parameters.AddWithValue("@p2", "" & DgvEx1.Rows(i).Cells(1).Value)
                         cm.ExecuteNonQuery()
                     Next
+                    cm.Transaction.Commit()
                     '履歴
                     sub履歴登録("", Me.Text)
                 End Using
