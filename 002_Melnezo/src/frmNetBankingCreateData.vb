@@ -393,6 +393,7 @@ Public Class frmNetBankingCreateData
             Case "Tesuuryou"
                 If String.IsNullOrWhiteSpace(sKey) Then
                     foundRow.Item("Tesuuryou") = 0
+                    foundRow.Item("furikomiKingaku") = foundRow.Item("sisyutsugaku")
                 Else
                     ' The fee is taken from the edited text: Mono writes it into the row only after
                     ' this event.

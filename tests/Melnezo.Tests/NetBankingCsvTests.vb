@@ -107,7 +107,7 @@ Public Class NetBankingCsvTests
     Public Sub NetBankingChecksThePayeesAndTakesAFeeTypedIntoTheGrid()
         AddTransferData()
         Exec("update 支払先マスタ set kouzaNo=NULL where 支払先コード=2")
-        Dim transfers As DataTable = Nothing
+        Dim transfers As DataTable = Nothing, cleared As (Decimal, Decimal)
         Using boxes = Answer(
             Sub(f)
                 If TypeOf f Is frmNetBankingSetting Then
@@ -117,6 +117,14 @@ Public Class NetBankingCsvTests
                 ElseIf TypeOf f Is frmNetBankingCreateData Then
                     Dim c = DirectCast(f, frmNetBankingCreateData)
                     transfers = c.wTable
+                    ' The fee of 山田商店 8,000 (440) is cleared. Mono cannot store an empty cell in a currency
+                    ' column, so CellValidated is raised as Windows raises it after storing it.
+                    c.DgvEx1.CurrentCell = c.DgvEx1(4, 0)
+                    c.DgvEx1.BeginEdit(True)
+                    c.DgvEx1.EditingControl.Text = ""
+                    c.GetType().GetMethod("DgvEx1_CellValidated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {c.DgvEx1, New DataGridViewCellEventArgs(4, 0)})
+                    c.DgvEx1.CancelEdit()
+                    cleared = (CDec(transfers.Rows(0)("Tesuuryou")), CDec(transfers.Rows(0)("furikomiKingaku")))
                     For Each typed In {"220", "9000"}
                         ' Typed into the fee cell of 山田商店 8,000, then the cell is left.
                         c.DgvEx1.CurrentCell = c.DgvEx1(4, 0)
@@ -134,6 +142,7 @@ Public Class NetBankingCsvTests
             Assert.Equal({"鈴木文具" & Environment.NewLine & "の口座情報に不足情報があります。" & Environment.NewLine & "不足情報を登録後に行って下さい。",
                           "支出額より大きい手数料は入力できません。"}, boxes.Messages)
         End Using
+        Assert.Equal((0D, 8000D), cleared)
         Assert.Equal((220D, 7780D), (CDec(transfers.Rows(0)("Tesuuryou")), CDec(transfers.Rows(0)("furikomiKingaku"))))
         Assert.Empty(Sql("select * from 振込データ").Rows)
     End Sub
