@@ -243,8 +243,8 @@ Public Class frmNetBankingCreateData
             Return
         End If
 
-        ' The query is lazy. It runs once for Count and again for the loop, and the loop changes
-        ' only fee columns, so both runs see the same rows.
+        ' The query is lazy. It runs for Count, for the fee check and again for the loop, and the
+        ' loop changes only fee columns, so all runs see the same rows.
         Dim q = From x In _wTable
                 Where x("selectChk") = True
 
@@ -254,6 +254,12 @@ Public Class frmNetBankingCreateData
                              "選択",
                               MessageBoxButtons.OK,
                               MessageBoxIcon.Information)
+            Return
+        End If
+        ' Refused as in the grid: a fee as large as an expenditure leaves no transfer amount. Text that
+        ' does not parse is left to the CDec below, which reports it.
+        If Decimal.TryParse(txtTesuuryou.Text, decData) AndAlso q.Any(Function(x) CDec(x("sisyutsugaku")) <= decData) Then
+            MessageBox.Show("支出額より大きい手数料は入力できません。", "入力エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         End If
 

@@ -133,6 +133,10 @@ Public Class NetBankingCsvTests
                         c.DgvEx1.EndEdit()
                     Next
                     c.DgvEx1.CancelEdit()
+                    ' A bulk fee of 8,000 on the checked 山田商店 8,000 is refused as a typed one is.
+                    transfers.Rows(0)("selectChk") = True
+                    c.txtTesuuryou.Text = "8000"
+                    Handler(f, "CmdIkkatsu_Click")
                     f.Close()
                 Else
                     f.Close()
@@ -140,7 +144,7 @@ Public Class NetBankingCsvTests
             End Sub)
             NetBankingFromSearch()
             Assert.Equal({"鈴木文具" & Environment.NewLine & "の口座情報に不足情報があります。" & Environment.NewLine & "不足情報を登録後に行って下さい。",
-                          "支出額より大きい手数料は入力できません。"}, boxes.Messages)
+                          "支出額より大きい手数料は入力できません。", "支出額より大きい手数料は入力できません。"}, boxes.Messages)
         End Using
         Assert.Equal((0D, 8000D), cleared)
         Assert.Equal((220D, 7780D), (CDec(transfers.Rows(0)("Tesuuryou")), CDec(transfers.Rows(0)("furikomiKingaku"))))
