@@ -435,7 +435,7 @@ Public Class frmBankM
         Dim intShin As Integer = 0
         Dim intKo As Integer = 0
         For Each dr_wk As DataRow In _dt_wk.Rows
-            Dim intMatchCnt = _dt_Master.AsEnumerable.Where(Function(x) x("bankCD").ToString = dr_wk("bankCD").ToString).
+            Dim intMatchCnt = _dt_Master.AsEnumerable.Where(Function(x) x.RowState <> DataRowState.Deleted AndAlso x("bankCD").ToString = dr_wk("bankCD").ToString).
                 Where(Function(x) x("shitenCD").ToString = dr_wk("shitenCD").ToString).Count
 
             '一致なし
@@ -458,7 +458,7 @@ Public Class frmBankM
 
 
                 Dim rowMatch = _dt_Master.AsEnumerable.
-                                Where(Function(x) x("bankCD").ToString = dr_wk("bankCD").ToString).
+                                Where(Function(x) x.RowState <> DataRowState.Deleted AndAlso x("bankCD").ToString = dr_wk("bankCD").ToString).
                                 Where(Function(x) x("shitenCD").ToString = dr_wk("shitenCD").ToString)
                 For Each row In rowMatch
                     For Each col As DataColumn In _dt_Master.Columns

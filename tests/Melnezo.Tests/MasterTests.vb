@@ -217,11 +217,11 @@ Public Class MasterTests
 
         Dim csv = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "銀行登録.csv")
         Dim sjis = Text.Encoding.GetEncoding(932)
-        f = Open(Of frmBankM)()
-        Using d As New Dialogs(
+        Dim export = True
+        Dim work As Action(Of Form) =
             Sub(x)
                 If TypeOf x Is frmBankCSV Then
-                    Btn(x, "Cmd_csv_out").PerformClick()
+                    If export Then Btn(x, "Cmd_csv_out").PerformClick()
                     Btn(x, "Cmd_CSV_Input").PerformClick()
                 ElseIf TypeOf x Is csv_read Then
                     Btn(x, "button1").PerformClick()
@@ -231,17 +231,31 @@ Public Class MasterTests
                     Btn(x, "Cmd_Reg").PerformClick()
                 Else
                     ' The file dialog: the CSV just written, edited as a user would in a spreadsheet.
-                    File.WriteAllText(csv, File.ReadAllText(csv, sjis).Replace("駅前", "駅前通") & vbCrLf & "138,ゆうちょ銀行,ﾕｳﾁﾖ,19,〇一九,ｾﾞﾛｲﾁｷﾕｳ", sjis)
+                    If export Then File.WriteAllText(csv, File.ReadAllText(csv, sjis).Replace("駅前", "駅前通") & vbCrLf & "138,ゆうちょ銀行,ﾕｳﾁﾖ,19,〇一九,ｾﾞﾛｲﾁｷﾕｳ", sjis)
                     x.Controls.OfType(Of ComboBox)().First(Function(c) c.Text = "*.csv").Text = csv
                     x.Controls.OfType(Of Button)().First(Function(c) c.Text = "Open").PerformClick()
                 End If
-            End Sub)
+            End Sub
+        f = Open(Of frmBankM)()
+        Using d As New Dialogs(work)
             Press(f, Keys.F5)
             Press(f, Keys.F12)
             Assert.Contains("新規：1件" & vbCrLf & "更新：3件", d.Messages.Last())
         End Using
         Assert.Equal({"1|0005|三菱銀行|ﾐﾂﾋﾞｼ|001|本店|ﾎﾝﾃﾝ", "2|0005|三菱銀行|ﾐﾂﾋﾞｼ|012|駅前通|ｴｷﾏｴ", "3|9900|ゆうちょ銀行|ﾕｳﾁﾖ|018|〇一八|",
                       "4|0138|ゆうちょ銀行|ﾕｳﾁﾖ|019|〇一九|ｾﾞﾛｲﾁｷﾕｳ"}, Rows("select * from 銀行マスタ order by SEQ"))
+
+        ' A row deleted (F3) before the same file is read again is out of the merge: the file's row for it comes back as new.
+        export = False
+        f = Open(Of frmBankM)()
+        Using d As New Dialogs(work)
+            f.DgvEx1.Rows(0).Selected = True
+            Press(f, Keys.F3)
+            Press(f, Keys.F5)
+            Press(f, Keys.F12)
+            Assert.Contains("新規：1件" & vbCrLf & "更新：3件", d.Messages.Last())
+        End Using
+        Assert.Equal({"2|012", "3|018", "4|019", "5|001"}, Rows("select SEQ,shitenCD from 銀行マスタ order by SEQ"))
     End Sub
 
     ''' <summary>The import's checks: each bad field is listed by row, codes are zero-padded, and blank kana passes as in the grid.</summary>
