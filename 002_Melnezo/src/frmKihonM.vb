@@ -190,7 +190,8 @@ Public Class frmKihonM
     Private Sub CmdReg_Click(sender As Object, e As EventArgs) Handles CmdReg.Click
 
         'DataBindingsが有効な状態でbindingの情報をDataTableに返す
-        Me.Validate()
+        ' A failed check keeps the focus in its box and stops the save (Mono's Validate() always returns True).
+        If Not Me.Validate() OrElse Me.ActiveControl IsNot CmdReg Then Exit Sub
         _bindingsorce.EndEdit()
 
         If wTable.GetChanges() Is Nothing Then

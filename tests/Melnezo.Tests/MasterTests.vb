@@ -306,6 +306,16 @@ Public Class MasterTests
         End Using
         Assert.Equal({"1|0000000077|9900|ゆうちょ銀行|ﾕｳﾁﾖ|018|〇一八||普通|0000045|ｶﾞｯｺｳ"},
                      Rows("select SEQ,itakuCD,bankCD,bankName,bankKana,shitenCD,shitenName,shitenKana,kouzaType,kouzaNo,irainin from 基本情報"))
+
+        ' F12 with a non-numeric code still in its box saves nothing.
+        f = Open(Of frmKihonM)()
+        Using d As New Dialogs()
+            f.txtitakuCD.Focus() : f.txtitakuCD.Text = "7a"
+            Press(f, Keys.F12)
+            Assert.Equal({"0000000077"}, Rows("select itakuCD from 基本情報"))
+            Assert.Equal({"数値のみ入力可能です。"}, d.Messages)
+            f.Close()
+        End Using
     End Sub
 
     ''' <summary>
