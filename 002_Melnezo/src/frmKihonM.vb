@@ -341,6 +341,7 @@ Public Class frmKihonM
         txtbankCD.Text = wData.BankCD
         lblbankName.Text = wData.BankName
         lblbankKana.Text = wData.BankKana
+        If Not String.IsNullOrWhiteSpace(txtshitenCD.Text) Then subBankDiplay(BankEnum.ShitenCD)
 
         frmsearch.Dispose()
 
@@ -428,6 +429,8 @@ Public Class frmKihonM
                 If bankenum = BankEnum.BankCD Then
                     lblbankName.Text = wSTable.Rows(0)("bankName").ToString
                     lblbankKana.Text = wSTable.Rows(0)("bankKana").ToString
+                    '選択済みの支店はこの金融機関で検索しなおす（無ければ入力しなおし）
+                    If Not String.IsNullOrWhiteSpace(txtshitenCD.Text) Then subBankDiplay(BankEnum.ShitenCD)
                 Else
                     lblshitenName.Text = wSTable.Rows(0)("shitenName").ToString
                     lblshitenKana.Text = wSTable.Rows(0)("shitenKana").ToString

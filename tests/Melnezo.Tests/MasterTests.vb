@@ -316,6 +316,17 @@ Public Class MasterTests
             Assert.Equal({"数値のみ入力可能です。"}, d.Messages)
             f.Close()
         End Using
+
+        ' Another bank, typed or picked (F7), keeps the branch only if it has one of that number.
+        f = Open(Of frmKihonM)()
+        Using d As New Dialogs(Sub(x) Pick(x, 1))
+            leave(f.txtbankCD, "5", f.txtkouzaNo)
+            leave(f.txtshitenCD, "12", f.txtkouzaNo)
+            Press(f, Keys.F7)
+            Press(f, Keys.F12)
+            Assert.Equal({"検索データが見つかりません", "検索データが見つかりません"}, d.Messages)
+        End Using
+        Assert.Equal({"9900|ゆうちょ銀行||"}, Rows("select bankCD,bankName,shitenCD,shitenName from 基本情報"))
     End Sub
 
     ''' <summary>
