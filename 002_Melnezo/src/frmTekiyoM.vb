@@ -114,6 +114,10 @@ Public Class frmTekiyoM
                   MessageBoxButtons.YesNo) = DialogResult.Yes Then
                 'Yesの時
                 DgvEx1.Rows.Remove(DgvEx1.CurrentRow)
+                '下の行のコードを詰める（コードは行の位置）
+                For irow As Integer = 0 To DgvEx1.Rows.Count - 1
+                    If Not DgvEx1.Rows(irow).IsNewRow Then DgvEx1.Rows(irow).Cells(0).Value = irow + 1
+                Next
             End If
             DgvEx1.Select()
 

@@ -354,6 +354,19 @@ Public Class MasterTests
         End Using
         Assert.Equal({"1|消耗品購入", "2|会費徴収"}, Rows("select * from 摘要マスタ order by 摘要コード"))
         Assert.Equal({"摘要"}, Rows("select 処理名 from 処理履歴"))
+
+        ' The top row removed: the rows below close up, so a new row takes the next code.
+        Exec("insert into 摘要マスタ values(3,'印刷代')")
+        f = Open(Of frmTekiyoM)()
+        g = f.DgvEx1
+        Using d As New Dialogs()
+            g.Focus()
+            g.CurrentCell = g(1, 0)
+            Press(f, Keys.F3)
+            Type(g, g.NewRowIndex, "g支払先", "交通費")
+            Press(f, Keys.F12)
+        End Using
+        Assert.Equal({"1|会費徴収", "2|印刷代", "3|交通費"}, Rows("select * from 摘要マスタ order by 摘要コード"))
     End Sub
 
     Private Shared Function Btn(f As Form, name As String) As Button
