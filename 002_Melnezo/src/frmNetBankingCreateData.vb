@@ -511,9 +511,12 @@ Public Class frmNetBankingCreateData
                 Dim kaikeiRows = From x In wTable
                                  Where x("kou").ToString = tKaikei
                 ' CopyToDataTable throws on an empty sequence, so it is called only when this
-                ' account has rows.
+                ' account has rows. An account without rows gets an empty table, so no file is
+                ' written for it.
                 If kaikeiRows.Count > 0 Then
                     furikomiTable = kaikeiRows.CopyToDataTable
+                Else
+                    furikomiTable = wTable.Clone
                 End If
             End If
 

@@ -104,6 +104,32 @@ Public Class NetBankingCsvTests
     End Sub
 
     <Fact>
+    Public Sub NetBankingPerAccountWritesNoFileForAnAccountWithoutRows()
+        AddTransferData()
+        Using boxes = Answer(
+            Sub(f)
+                Select Case True
+                    Case TypeOf f Is frmNetBankingSetting
+                        Handler(f, "CmdKettei_Click")
+                    Case TypeOf f Is frmNetBankingCreateData
+                        ' One file per account; 特別会計 has none of the rows.
+                        Dim c = DirectCast(f, frmNetBankingCreateData)
+                        c.MotoKouza = 2
+                        c.KaikeiList = {"一般会計", "特別会計"}
+                        c.DateTimePicker1.Value = New Date(2024, 6, 14)
+                        Handler(f, "Button12_Click")
+                    Case Else
+                        f.Close()
+                End Select
+            End Sub)
+            NetBankingFromSearch()
+            Assert.Contains("出力するデータはありません", boxes.Messages)
+        End Using
+        Assert.Equal({"2024年6月14日一般会計.txt"}, Directory.GetFiles(m_Folder).Select(Function(p) Path.GetFileName(p)))
+        Assert.Equal(3, Sql("select * from 振込データ").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub NetBankingChecksThePayeesAndTakesAFeeTypedIntoTheGrid()
         AddTransferData()
         Exec("update 支払先マスタ set kouzaNo=NULL where 支払先コード=2")
