@@ -59,6 +59,8 @@ Public Class frmBankCSV
 
             ' データセットをオブジェクトで書き出す
             For Each row As DataRow In _dataTable_CSVOUT.Rows
+                ' A row deleted on the screen but not yet saved is not written.
+                If row.RowState = DataRowState.Deleted Then Continue For
                 Dim cols As New List(Of String)
                 For Each kind As String In usecolsName
                     cols.Add(row(kind).ToString)

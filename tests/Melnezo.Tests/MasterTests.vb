@@ -256,6 +256,19 @@ Public Class MasterTests
             Assert.Contains("新規：1件" & vbCrLf & "更新：3件", d.Messages.Last())
         End Using
         Assert.Equal({"2|012", "3|018", "4|019", "5|001"}, Rows("select SEQ,shitenCD from 銀行マスタ order by SEQ"))
+
+        ' The CSV written after a delete (F3) leaves the deleted row out.
+        f = Open(Of frmBankM)()
+        Using d As New Dialogs(Sub(x)
+                                   Btn(x, "Cmd_csv_out").PerformClick()
+                                   x.Close()
+                               End Sub)
+            f.DgvEx1.Rows(0).Selected = True
+            Press(f, Keys.F3)
+            Press(f, Keys.F5)
+            Assert.Contains("出力しました", d.Messages.Last())
+        End Using
+        Assert.DoesNotContain("本店", File.ReadAllText(csv, sjis))
     End Sub
 
     ''' <summary>The import's checks: each bad field is listed by row, codes are zero-padded, and blank kana passes as in the grid.</summary>
