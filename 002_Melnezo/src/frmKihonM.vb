@@ -191,7 +191,7 @@ Public Class frmKihonM
 
         'DataBindingsが有効な状態でbindingの情報をDataTableに返す
         ' A failed check keeps the focus in its box and stops the save (Mono's Validate() always returns True).
-        If Not Me.Validate() OrElse Me.ActiveControl IsNot CmdReg Then Exit Sub
+        If Me.ActiveControl IsNot CmdReg OrElse Not Me.Validate() Then Exit Sub
         _bindingsorce.EndEdit()
 
         If wTable.GetChanges() Is Nothing Then
