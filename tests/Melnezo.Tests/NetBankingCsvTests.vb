@@ -66,21 +66,30 @@ Public Class NetBankingCsvTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub NetBankingWritesTheTransferFileForTwoPayeesAndRecords振込データ()
-        AddTransferData()
-        Using boxes = Answer(
+    ''' <summary>
+    ''' Answers the transfer screens: 条件決定 on the settings; on データ作成, setUp, the date 2024/6/14 and 作成.
+    ''' </summary>
+    Private Function CreateTransferFile(Optional setUp As Action(Of frmNetBankingCreateData) = Nothing) As Dialogs
+        Return Answer(
             Sub(f)
                 Select Case True
                     Case TypeOf f Is frmNetBankingSetting, TypeOf f Is frmNetBankingPrnSetting
                         Handler(f, "CmdKettei_Click")
                     Case TypeOf f Is frmNetBankingCreateData
-                        DirectCast(f, frmNetBankingCreateData).DateTimePicker1.Value = New Date(2024, 6, 14)
+                        Dim c = DirectCast(f, frmNetBankingCreateData)
+                        setUp?.Invoke(c)
+                        c.DateTimePicker1.Value = New Date(2024, 6, 14)
                         Handler(f, "Button12_Click")
                     Case Else
                         f.Close()
                 End Select
             End Sub)
+    End Function
+
+    <Fact>
+    Public Sub NetBankingWritesTheTransferFileForTwoPayeesAndRecords振込データ()
+        AddTransferData()
+        Using boxes = CreateTransferFile()
             NetBankingFromSearch()
             Assert.StartsWith("振込データを出力しました。" & vbCrLf & "2024年6月14日代表口座.txt", boxes.Messages.Last())
         End Using
@@ -106,22 +115,11 @@ Public Class NetBankingCsvTests
     <Fact>
     Public Sub NetBankingPerAccountWritesNoFileForAnAccountWithoutRows()
         AddTransferData()
-        Using boxes = Answer(
-            Sub(f)
-                Select Case True
-                    Case TypeOf f Is frmNetBankingSetting
-                        Handler(f, "CmdKettei_Click")
-                    Case TypeOf f Is frmNetBankingCreateData
-                        ' One file per account; 特別会計 has none of the rows.
-                        Dim c = DirectCast(f, frmNetBankingCreateData)
-                        c.MotoKouza = 2
-                        c.KaikeiList = {"一般会計", "特別会計"}
-                        c.DateTimePicker1.Value = New Date(2024, 6, 14)
-                        Handler(f, "Button12_Click")
-                    Case Else
-                        f.Close()
-                End Select
-            End Sub)
+        ' One file per account; 特別会計 has none of the rows.
+        Using boxes = CreateTransferFile(Sub(c)
+                                             c.MotoKouza = 2
+                                             c.KaikeiList = {"一般会計", "特別会計"}
+                                         End Sub)
             NetBankingFromSearch()
             Assert.Contains("出力するデータはありません", boxes.Messages)
         End Using
