@@ -80,13 +80,12 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            If Pending IsNot Nothing Then Pending.Rollback()
+            Close()
             If Inner IsNot Nothing Then Inner.Dispose()
         End Sub
     End Class
 
     Public Class OleDbTransaction
-        Implements IDisposable
 
         Private ReadOnly _conn As OleDbConnection
         Friend ReadOnly Inner As SqliteTransaction
@@ -104,10 +103,6 @@ Namespace Global.System.Data.OleDb
         Public Sub Rollback()
             Inner.Rollback()
             _conn.Pending = Nothing
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            If _conn.Pending Is Me Then Rollback()
         End Sub
     End Class
 
